@@ -1,0 +1,64 @@
+Partial Class frmFoodBuild
+    Inherits System.Windows.Forms.Form
+#Region " Windows Form Designer generated code "
+    Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuImport As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuExport As System.Windows.Forms.MenuItem
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents MenuItem4 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem5 As System.Windows.Forms.MenuItem
+    Friend WithEvents lstvGroups As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader41 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader42 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader43 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader44 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader45 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents mnuDetails As System.Windows.Forms.MenuItem
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuGroups As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuMedical As System.Windows.Forms.MenuItem
+    Friend WithEvents pnlBoxPie As System.Windows.Forms.Panel
+    Friend WithEvents pnlChart As System.Windows.Forms.Panel
+    Friend WithEvents btnPieHelbon As System.Windows.Forms.Button
+    Friend WithEvents btnPiePahmemot As System.Windows.Forms.Button
+    Friend WithEvents btnPieShuman As System.Windows.Forms.Button
+    Friend WithEvents ColumnHeader46 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader47 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader48 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader49 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader50 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lstBoxCal As System.Windows.Forms.ListView
+    Friend WithEvents MenuItem7 As System.Windows.Forms.MenuItem
+    Friend WithEvents lblBold As System.Windows.Forms.Label
+    Friend WithEvents mnuCopy As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuCut As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuPaste As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem11 As System.Windows.Forms.MenuItem
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents lstvFiles As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader52 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader53 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader54 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader55 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader56 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ListView6 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader16 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader17 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader18 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader19 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader20 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ListView7 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader51 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents FavMenu As System.Windows.Forms.ContextMenu
+    Friend WithEvents mnuItemNewCat As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuItemDelCat As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuItemDelMenu As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuItemMenuSav As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem8 As System.Windows.Forms.MenuItem
+    Friend WithEvents btnDown As System.Windows.Forms.Button
+    Friend WithEvents btnUp As System.Windows.Forms.Button
+    Friend WithEvents mnuRelocate As System.Windows.Forms.MenuItem
+#End Region
+End Class
