@@ -2,6 +2,7 @@ Imports Dordania.Application.DB.Direct
 
 Public Class clsFoodTypeCOL
   Inherits clsFoodTypeDBCOL
+  Private ValueObject As Hashtable
 
   Public Sub New(ByRef tmpDBConnect As clsDBConnect)
     MyBase.New(tmpDBConnect)

@@ -7,6 +7,7 @@ Imports Dordania.Global
 ''' </summary>
 Public Class clsIdleWeight
   Inherits clsIdleWeightDB
+  Public Frame As Types.enmBodyFrame
 
   Public Sub New(ByRef tmpDBConnect As clsDBConnect)
     MyBase.New(tmpDBConnect)

@@ -3,6 +3,7 @@ Imports Dordania.Application.DB.Direct
 
 Public Class clsMeasurement
    Inherits Dordania.Application.DB.Direct.clsMeasurementDB
+   Public DBConnectStat As clsDBConnect
 
 #Region "Measurement DB"
 
@@ -728,13 +729,13 @@ Public Class clsMeasurement
          Dim DailyActivity As enmDailyActivity = Me.GetUser.DailyActivity
          ' An activity outside these cases gives 0.
          Select Case DailyActivity
-            Case enmDailyActivity.Sitting
+            Case enmDailyActivity.None
                tmpE1 = 0
-            Case enmDailyActivity.MildExercise
+            Case enmDailyActivity.Light
                tmpE1 = 0.3
-            Case enmDailyActivity.ModerateExercise
+            Case enmDailyActivity.Medium
                tmpE1 = 0.5
-            Case enmDailyActivity.HardExercise
+            Case enmDailyActivity.Heavy
                tmpE1 = 0.8
          End Select
          Return tmpE1
@@ -747,13 +748,13 @@ Public Class clsMeasurement
          Dim Exercise As enmExercise = Me.GetUser.Exercise
          ' An exercise level outside these cases gives 0.
          Select Case Exercise
-            Case enmExercise.Sitting
+            Case enmExercise.None
                tmpE2 = 0
-            Case enmExercise.MildExercise
+            Case enmExercise.Light
                tmpE2 = 0.2
-            Case enmExercise.ModerateExercise
+            Case enmExercise.Medium
                tmpE2 = 0.4
-            Case enmExercise.HardExercise
+            Case enmExercise.Athlet
                tmpE2 = 2
          End Select
          Return tmpE2
@@ -1141,13 +1142,13 @@ Public Class clsMeasurement
       Dim tmpIdleWeight As clsIdleWeight = Me.GetIdleWeight
       ' The W2..W3 range is inclusive at both ends.
       If Me.Weight >= tmpIdleWeight.W2 And Me.Weight <= tmpIdleWeight.W3 Then
-         Return enmDynamicTextWeight.NormWeight
+         Return enmDynamicTextWeight.Perfect
 
       ElseIf Me.Weight < tmpIdleWeight.W2 Then
-         Return enmDynamicTextWeight.UnderWeight
+         Return enmDynamicTextWeight.BelowPerfect
 
       ElseIf Me.Weight > tmpIdleWeight.W3 Then
-         Return enmDynamicTextWeight.OverWeight
+         Return enmDynamicTextWeight.AbovePerfect
       End If
 
    End Function
@@ -1156,16 +1157,16 @@ Public Class clsMeasurement
       Dim tmpUser As clsUser = Me.GetUser
       Dim tmpBodyFatRecommend As clsBodyFatRecommend = tmpUser.GetBodyFatRecommend
       If Me.BodyFat < tmpBodyFatRecommend.S1 Then
-         Return enmDynamicTextBodyFat.LowExcPerc
+         Return enmDynamicTextBodyFat.BelowLowerLimit
 
       ElseIf Me.BodyFat >= tmpBodyFatRecommend.S3 And Me.BodyFat <= tmpBodyFatRecommend.S4 Then
-         Return enmDynamicTextBodyFat.HighPerc
+         Return enmDynamicTextBodyFat.MidRange
 
       ElseIf Me.BodyFat >= tmpBodyFatRecommend.S4 Then
-         Return enmDynamicTextBodyFat.HighExcPerc
+         Return enmDynamicTextBodyFat.AboveMidRange
 
       ElseIf Me.BodyFat >= tmpBodyFatRecommend.S1 And Me.BodyFat <= tmpBodyFatRecommend.S2 Then
-         Return enmDynamicTextBodyFat.LowPerc
+         Return enmDynamicTextBodyFat.Perfect
 
       End If
    End Function
@@ -1236,6 +1237,7 @@ End Class
 
 Public Class clsMeasurementCOL
    Inherits Dordania.Application.DB.Direct.clsMeasurementDBCOL
+   Public DBConnectStat As clsDBConnect
 
 #Region " Custom Code "
 

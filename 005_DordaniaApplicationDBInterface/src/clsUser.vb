@@ -6,6 +6,7 @@ Imports Dordania.Application.DB.Direct
 ''' </summary>
 Public Class clsUser
     Inherits clsUserDB
+    Public DBConnectStat As clsDBConnect
 #Region "Constructors"
     ''' <summary>
     ''' DBConnectStat must be set here because the body-fat, BMR and measurement objects read from
@@ -161,13 +162,13 @@ Public Class clsUser
     End Property
 
 
-    ''' <summary>
-    ''' Read-only here, because Shadows hides the base setter from callers that use clsUser.
-    ''' </summary>
-    Public Shadows ReadOnly Property Gender As enmGender
+    Public Shadows Property Gender As enmGender
         Get
             Return CType(MyBase.Gender, enmGender)
         End Get
+        Set(value As enmGender)
+            MyBase.Gender = value
+        End Set
     End Property
 
     Public Shadows Property BodyFrame As enmBodyFrame
@@ -292,6 +293,7 @@ End Class
 ''' </summary>
 Public Class clsUserCOL
     Inherits clsUserDBCOL
+    Public DBConnectStat As clsDBConnect
 #Region "Constructors"
     Public Sub New(ByRef tmpDBConnectUser As clsDBConnect, ByVal tmpDBConnectStat As clsDBConnect)
         MyBase.New(tmpDBConnectUser)
