@@ -174,11 +174,11 @@ Partial Public Class MeasurementsManagment
                 ReplaceReportValue(ReportTemplate, "BodyFrame", "גדול")
         End Select
         Select Case Measurement.DailyActivity
-            Case enmDailyActivity.Soft
+            Case enmDailyActivity.Light
                 ReplaceReportValue(ReportTemplate, "DailyActivity", "קל")
             Case enmDailyActivity.Medium
                 ReplaceReportValue(ReportTemplate, "DailyActivity", "מתון")
-            Case enmDailyActivity.Hard
+            Case enmDailyActivity.Heavy
                 ReplaceReportValue(ReportTemplate, "DailyActivity", "קשה")
         End Select
 

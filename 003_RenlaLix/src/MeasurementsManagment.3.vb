@@ -42,9 +42,9 @@ Partial Public Class MeasurementsManagment
         Select Case Measurement.DailyActivity
             Case enmDailyActivity.Light
                 CalcK4 = 3.66 * xWI
-            Case enmDailyActivity.Moderate
+            Case enmDailyActivity.Medium
                 CalcK4 = 3.17 * xWI
-            Case enmDailyActivity.Strenuous
+            Case enmDailyActivity.Heavy
                 CalcK4 = 6.231 * xWI
         End Select
     End Function

@@ -12,7 +12,7 @@ Partial Class OnlineSend
         End If
         MyBase.Dispose(disposing)
     End Sub
-    Friend WithEvents AxWebBrowser1 As AxSHDocVw.AxWebBrowser
+    Friend WithEvents AxWebBrowser1 As System.Windows.Forms.WebBrowser
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
@@ -23,15 +23,12 @@ Partial Class OnlineSend
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(OnlineSend))
-        Me.AxWebBrowser1 = New AxSHDocVw.AxWebBrowser()
-        CType(Me.AxWebBrowser1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.AxWebBrowser1 = New System.Windows.Forms.WebBrowser()
         Me.SuspendLayout()
         '
         'AxWebBrowser1
         '
-        Me.AxWebBrowser1.Enabled = True
         Me.AxWebBrowser1.Location = New System.Drawing.Point(16, 16)
-        Me.AxWebBrowser1.OcxState = CType(resources.GetObject("AxWebBrowser1.OcxState"), System.Windows.Forms.AxHost.State)
         Me.AxWebBrowser1.Size = New System.Drawing.Size(300, 120)
         Me.AxWebBrowser1.TabIndex = 0
         '
@@ -47,7 +44,6 @@ Partial Class OnlineSend
         Me.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "שליחת עדכונים"
-        CType(Me.AxWebBrowser1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub

@@ -48,8 +48,8 @@ Public Class OnlineSend
         Kill("ReportsTemp\Temp.html")
     End Sub
 
-    Private Sub AxWebBrowser1_NavigateComplete2(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_NavigateComplete2Event) Handles AxWebBrowser1.NavigateComplete2
-        If InStr(e.uRL, "disp=ok", CompareMethod.Text) Then
+    Private Sub AxWebBrowser1_Navigated(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatedEventArgs) Handles AxWebBrowser1.Navigated
+        If InStr(e.Url.ToString, "disp=ok", CompareMethod.Text) Then
             Dim fileWriter As StreamWriter = New StreamWriter("OnlineSend.txt")
             fileWriter.Write("")
             fileWriter.Close()

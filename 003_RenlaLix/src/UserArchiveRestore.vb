@@ -38,7 +38,7 @@ Public Class UserArchiveRestore
 
     Public Sub LoadUserCOL()
         Me.UserCOL.Clear()
-        Me.UserCOL.LoadByStatusOrderByLastName(Dordania.Application.DB.Interface.enmStatus.Archived)
+        Me.UserCOL.LoadByStatusOrderByLastName(Dordania.Application.DB.Interface.enmStatus.NotActive)
     End Sub
 
 #End Region

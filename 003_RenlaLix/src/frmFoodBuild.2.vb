@@ -193,7 +193,7 @@ Partial Public Class frmFoodBuild
     ''' </summary>
     Private prevTxtDays As New List(Of String)
 
-    Dim Imported As Boolean = False
+    Friend Imported As Boolean = False
     Public DayName(7) As String
     Public MealsSums(6) As Double
     Public DaysSums(7) As Double
@@ -205,7 +205,7 @@ Partial Public Class frmFoodBuild
     Public PregnetMode As Int16 = 0
 
     ' ==== Clipboard
-    Public ClipCopy As New mdlGlobal.FoodLine
+    Friend ClipCopy As New mdlGlobal.FoodLine
 
     Public Sub New()
         InitializeComponent()

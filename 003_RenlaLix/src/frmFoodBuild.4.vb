@@ -14,8 +14,6 @@ Partial Public Class frmFoodBuild
 
 #End Region
 
-    Public Property txtDays As String
-
     Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
         Dim InputDay As String
         InputDay = InputBox("?לאיזה יום להעתיק תפריט זה" & vbCrLf & "הכנס ערך: 1=ראשון, 7=שבת", , "1,2,3,4,5,6,7")
@@ -177,9 +175,9 @@ Partial Public Class frmFoodBuild
                     ' List row index equals the FoodLines index because the placeholder row is
                     ' always last and has no FoodLine.
                     Dim refFoodLine As FoodLine = Meals(ActiveDay, GetIndexOf(ActiveMealBox, LstViewsArray)).FoodLines(ActiveMealBox.SelectedItems.Item(0).Index)
-                    LipdsAmount = refFoodLine.MoreValues.Item(11) * refFoodLine.Amount
-                    CarbAmount = refFoodLine.MoreValues.Item(10) * refFoodLine.Amount
-                    ProteinAmount = refFoodLine.MoreValues.Item(5) * refFoodLine.Amount
+                    LipdsAmount = refFoodLine.MoreValues(11) * refFoodLine.Amount
+                    CarbAmount = refFoodLine.MoreValues(10) * refFoodLine.Amount
+                    ProteinAmount = refFoodLine.MoreValues(5) * refFoodLine.Amount
 
                     For a As Integer = 0 To 6
                         mnuChangeArray(a).Checked = False

@@ -428,7 +428,7 @@ Module mdlGlobal
 
     Public Function GetTextGlobal(ByVal Group As Integer, ByVal Key As String) As String
 
-        Return clsObjectText.GetText(DBConnectUser, Global.Dordania.Global.Types.enmObjectDataType.ObjectText, 0, Group, Key)
+        Return clsObjectText.GetText(DBConnectUser, Global.Dordania.Global.Types.enmObjectDataType.Global, 0, Group, Key)
 
     End Function
 
@@ -440,7 +440,7 @@ Module mdlGlobal
 
     Public Sub SetTextGlobal(ByVal Group As Integer, ByVal Key As String, ByVal Text As String)
 
-        clsObjectText.SetText(DBConnectUser, Global.Dordania.Global.Types.enmObjectDataType.ObjectText, 0, Group, Key, Text)
+        clsObjectText.SetText(DBConnectUser, Global.Dordania.Global.Types.enmObjectDataType.Global, 0, Group, Key, Text)
 
     End Sub
 
@@ -771,7 +771,7 @@ Module mdlGlobal
     Function Show6100(ByVal Gender As Dordania.Global.Types.enmGender, ByVal Height As String, ByVal Weight As String, ByVal BirthDate As Date) As Single
         Dim i10 As New Device6100
 
-        If Gender = Global.Dordania.Global.Types.enmGender.Man Then
+        If Gender = Global.Dordania.Global.Types.enmGender.Male Then
             i10.Sex = "M"
         Else
             i10.Sex = "F"
@@ -918,7 +918,7 @@ KillErr:
         Waist = Waist / 2.54
         Weight = Weight / 0.454
 
-        If Gender = Global.Dordania.Global.Types.enmGender.Man Then
+        If Gender = Global.Dordania.Global.Types.enmGender.Male Then
             CalcFatFromWaist = FormatNumber(((-98.42 + (4.15 * Waist) - (0.082 * Weight)) / Weight) * 100, 1)
         Else
             CalcFatFromWaist = FormatNumber(((-76.76 + (4.15 * Waist) - (0.082 * Weight)) / Weight) * 100, 1)
@@ -928,7 +928,7 @@ KillErr:
 
     Public Function CalcFatFromScopes(ByVal Gender As Global.Dordania.Global.Types.enmGender, ByVal Age As Double, ByVal FOREARM As Double, ByVal ABDOMEN As Double, Optional ByVal BUTTOCKS As Double = 0, Optional ByVal THIGH As Double = 0, Optional ByVal ARM As Double = 0) As Double
 
-        If Gender = Global.Dordania.Global.Types.enmGender.Woman Then
+        If Gender = Global.Dordania.Global.Types.enmGender.Female Then
             If Age < 18 Then
                 CalcFatFromScopes = ((ABDOMEN * 0.5263 + THIGH * 0.8192 - FOREARM * 1.6968) - 19.6)
             Else
@@ -1193,9 +1193,9 @@ KillErr:
 
         If Measurement.CholesterolHDL = 0 Then
             Return "-"
-        ElseIf Measurement.GetUser.Gender = Global.Dordania.Global.Types.enmGender.Woman And Measurement.CholesterolHDL < 50 Then
+        ElseIf Measurement.GetUser.Gender = Global.Dordania.Global.Types.enmGender.Female And Measurement.CholesterolHDL < 50 Then
             Return "נמוך"
-        ElseIf Measurement.GetUser.Gender = Global.Dordania.Global.Types.enmGender.Man And Measurement.CholesterolHDL < 40 Then
+        ElseIf Measurement.GetUser.Gender = Global.Dordania.Global.Types.enmGender.Male And Measurement.CholesterolHDL < 40 Then
             Return "נמוך"
         Else
             Return "תקין"
