@@ -1,17 +1,22 @@
 Imports Dordania.Application.DB.Interface
 
 ''' <summary>
-''' The program's start: open the databases, take the active user of User.mdb (the Home edition has
-''' one) and run the main window for that user.
+''' The program's start: the main window for the active user of User.mdb (the Home edition has one).
 ''' </summary>
-Module mdlStart
+Public Module mdlStart
     <STAThread()>
     Sub Main()
+        Application.Run(MainWindow())
+    End Sub
+
+    ''' <summary>
+    ''' Opens the databases and makes the main window for the active user.
+    ''' </summary>
+    Public Function MainWindow() As MeasurementsManagment
         InitializeDBConnect()
         Dim Users As New clsUserCOL(DBConnectUser, DBConnectStat)
         Users.LoadByStatusOrderByLastName(enmStatus.Active)
-        Dim MainWindow As New MeasurementsManagment
+        MainWindow = New MeasurementsManagment
         MainWindow.CurrentUser = Users(0)
-        Application.Run(MainWindow)
-    End Sub
+    End Function
 End Module
