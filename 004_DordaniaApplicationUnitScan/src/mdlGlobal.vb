@@ -12,6 +12,7 @@ Public Structure OPT_DEN
 End Structure
 
 Public Enum enmResetError
+    PingError = 10
     UserCanceled = 15
     UnitError = 20
     UnitTimeout = 30
