@@ -1,0 +1,56 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Dordania.Application.DB.Interface
+Imports RenlaLix
+Imports Xunit
+
+<CollectionDefinition("Current folder", DisableParallelization:=True)>
+Public Class CurrentFolderCollection
+End Class
+
+''' <summary>
+''' The program opens Static.mdb and User.mdb in the current folder, as beside RenlaLix.exe; here the
+''' current folder holds fresh copies of the built ones, and nothing else runs meanwhile.
+''' </summary>
+<Collection("Current folder")>
+Public Class StartTests
+
+    <Fact>
+    Public Sub MainWindowComesUpForTheSeededUserWithItsRecordsListed()
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "RenlaLix-" & Guid.NewGuid.ToString("N"))
+        Dim Before As String = Environment.CurrentDirectory
+        Directory.CreateDirectory(Folder)
+        For Each Name As String In {"Static.mdb", "User.mdb", "FoodList.mdb"}
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Name), Path.Combine(Folder, Name))
+        Next
+        Environment.CurrentDirectory = Folder
+        Try
+            Using Window As MeasurementsManagment = mdlStart.MainWindow()
+                ' A measurement, then a newer medical record, stored as the program stores them.
+                For Each Hidden As String In {"", "Medical"}
+                    Dim M As New clsMeasurement(Window.CurrentUser.DBConnect, Window.CurrentUser.DBConnectStat)
+                    M.UserID = Window.CurrentUser.UserID
+                    M.AddDate = If(Hidden = "", #3/1/2024#, #4/1/2024#)
+                    M.Height = 175 : M.Weight = 80 : M.BodyFat = 24
+                    M.Insert()
+                    M.Hidden = Hidden
+                    If Hidden = "Medical" Then M.Pulse = 66
+                Next
+                Window.Show()
+
+                Assert.Equal("משתמש ביתי", Window.Controls.Find("lblUsername", True)(0).Text)
+                Dim Measurements As ListView = Window.Controls.Find("lstvwMeasurements", True)(0)
+                Assert.Equal(1, Measurements.Items.Count)
+                Assert.Equal("80.0", Measurements.Items(0).SubItems(8).Text)
+                Dim Medical As ListView = Window.Controls.Find("lstvMedical", True)(0)
+                Assert.Equal("66", Medical.Items(0).SubItems(2).Text)
+                ' The last measurement is the newest plain one, not the newer medical record.
+                Assert.Equal(#3/1/2024#, Window.GetLastMeasurement().AddDate)
+                Window.Close()
+            End Using
+        Finally
+            Environment.CurrentDirectory = Before
+        End Try
+    End Sub
+
+End Class
