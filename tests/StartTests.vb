@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Windows.Forms
 Imports Dordania.Application.DB.Interface
 Imports RenlaLix
@@ -17,14 +16,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub MainWindowComesUpForTheSeededUserWithItsRecordsListed()
-        Dim Folder As String = Path.Combine(Path.GetTempPath(), "RenlaLix-" & Guid.NewGuid.ToString("N"))
-        Dim Before As String = Environment.CurrentDirectory
-        Directory.CreateDirectory(Folder)
-        For Each Name As String In {"Static.mdb", "User.mdb", "FoodList.mdb"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Name), Path.Combine(Folder, Name))
-        Next
-        Environment.CurrentDirectory = Folder
-        Try
+        Using New FreshDatabases()
             Using Window As MeasurementsManagment = mdlStart.MainWindow()
                 ' A measurement, then a newer medical record, stored as the program stores them.
                 For Each Hidden As String In {"", "Medical"}
@@ -48,9 +40,7 @@ Public Class StartTests
                 Assert.Equal(#3/1/2024#, Window.GetLastMeasurement().AddDate)
                 Window.Close()
             End Using
-        Finally
-            Environment.CurrentDirectory = Before
-        End Try
+        End Using
     End Sub
 
 End Class
