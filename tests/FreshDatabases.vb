@@ -16,6 +16,14 @@ Public Class FreshDatabases
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Name), Path.Combine(Folder, Name))
         Next
         Environment.CurrentDirectory = Folder
+        ' The program opens its two connections once (mdlGlobal) and keeps them; as at a fresh start,
+        ' the next InitializeDBConnect opens them anew, here.
+        Dim Globals As Type = GetType(RenlaLix.mdlStart).Assembly.GetType("RenlaLix.mdlGlobal")
+        For Each Name As String In {"DBConnectStat", "DBConnectUser"}
+            Dim Connection As Object = Globals.GetField(Name).GetValue(Nothing)
+            If Connection IsNot Nothing Then Connection.CloseConn()
+            Globals.GetField(Name).SetValue(Nothing, Nothing)
+        Next
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -3,8 +3,10 @@ Imports Dordania.Application.DB.Interface
 Imports RenlaLix
 Imports Xunit
 
+' The tests that change the current folder, and those that use the stand-in unit (one for all of them).
 <CollectionDefinition("Current folder", DisableParallelization:=True)>
 Public Class CurrentFolderCollection
+    Implements ICollectionFixture(Of StandInUnit)
 End Class
 
 ''' <summary>

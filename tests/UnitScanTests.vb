@@ -33,8 +33,8 @@ Public Class StandInUnit
 
 End Class
 
+<Collection("Current folder")>
 Public Class UnitScanTests
-    Implements IClassFixture(Of StandInUnit)
 
     <Fact>
     Public Sub UnitAnswersThePing()

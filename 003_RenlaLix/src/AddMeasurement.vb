@@ -207,4 +207,360 @@ Partial Public Class AddMeasurement
     ''' widens to Double without loss when mixed with the Double calorie fields.
     ''' </summary>
     Private Const FoodMin As Integer = 800
+
+    ''' <summary>
+    ''' AddType 0 adds a measurement and 1 edits Measurement, which the caller has put in the fields;
+    ''' both show the measurement and recommendation tabs. Any other AddType is a medical record, on
+    ''' the other three tabs; Locked, it is a view of one the caller has put in the fields.
+    ''' </summary>
+    Private Sub AddMeasurement_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim Labels() As Label = {lblCustomData1, lblCustomData2, lblCustomData3, lblCustomData4, lblCustomData5, lblCustomData6, lblCustomData7}
+        For I As Integer = 0 To 6
+            Dim Name As String = GetTextGlobalDefault("CustomData" & (I + 1) & ".Name")
+            If Name <> "" Then Labels(I).Text = Name & ":"
+        Next
+
+        If AddType = 0 Or AddType = 1 Then
+            tbcMain.TabPages.Remove(TabPage1)
+            tbcMain.TabPages.Remove(tbpMedical)
+            tbcMain.TabPages.Remove(tbpPhysicalCondition)
+            tbcMain.SelectedTab = tbpMeasurement
+        Else
+            Me.Text = tbpMedical.Text
+            tbcMain.TabPages.Remove(tbpTreatments)
+            tbcMain.TabPages.Remove(tbpMeasurement)
+            tbcMain.SelectedTab = tbpMedical
+        End If
+
+        If AddType = 1 Then
+            Me.Text = "עדכון מדידה"
+            btnSave.Text = "עדכון"
+        ElseIf Not Locked Then
+            ' A new record is of now, and the user's height is the likely one.
+            dtpMeasurementAddDate.Value = Now
+            dtpNextVisit.Value = Now
+            txtHeight.Text = Zero2Null(CurrentUser.Height)
+            DefaultComboIndex(cmbCoUnits, 0)
+            DefaultComboIndex(cmbGlucoseUnits, 0)
+            DefaultComboIndex(cmbHbA1cUnits, 0)
+        End If
+
+        If Locked Then LockControls(Me.Controls)
+    End Sub
+
+    ''' <summary>
+    ''' A locked form is a view: nothing in it can be changed, it can only be closed.
+    ''' </summary>
+    Private Sub LockControls(ByVal Into As Control.ControlCollection)
+        For Each Ctl As Control In Into
+            If TypeOf Ctl Is TextBox Then
+                CType(Ctl, TextBox).ReadOnly = True
+            ElseIf TypeOf Ctl Is ComboBox Or TypeOf Ctl Is CheckBox Or TypeOf Ctl Is DateTimePicker _
+                    Or (TypeOf Ctl Is Button And Not Ctl Is btnCancel) Then
+                Ctl.Enabled = False
+            End If
+            LockControls(Ctl.Controls)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A new record gets its base columns through Insert, then its object data, which is kept under
+    ''' the new MeasurementID; an edited one is updated. A measurement also brings the user's height,
+    ''' weight and measurement type up to date. An empty number field is stored as 0.
+    ''' </summary>
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        Dim IsMeasurement As Boolean = (AddType = 0 Or AddType = 1)
+        Dim M As clsMeasurement = Measurement
+
+        If AddType <> 1 Then
+            M = New clsMeasurement(DBConnectUser, DBConnectStat)
+            M.UserID = CurrentUser.UserID
+            M.MeasurementType = CurrentUser.MeasurementType
+        End If
+
+        With M
+            .AddDate = dtpMeasurementAddDate.Value
+            If IsMeasurement Then
+                .Height = Val(txtHeight.Text)
+                .Weight = Val(txtWeight.Text)
+                .BodyFat = Val(txtBodyFat.Text)
+                .ScopeAbdomen = Val(txtScopeAbdomen.Text)
+                .ScopeThighs = Val(txtScopeThighs.Text)
+                .ScopeArmRested = Val(txtScopeArmRested.Text)
+            End If
+            If AddType = 1 Then .Update() Else .Insert()
+
+            If IsMeasurement Then
+                .ScopeForearm = Val(txtScopeForearm.Text)
+                .ScopeButtox = Val(txtScopeButtox.Text)
+                .ManuBMR = Val(txtBMR.Text)
+                .ManuWater = Val(txtWater.Text)
+                .ManuFoodCal = Val(txtNewFoodCal.Text)
+                .NextVisit = dtpNextVisit.Value
+                .Comments = txtComments.Text
+                .Recommendation = txtRecommendation.Text
+                .Summary = txtSummary.Text
+                CurrentUser.UpdateByMeasurement(M)
+                CurrentUser.Update()
+            Else
+                SaveMedical(M)
+                .Hidden = "Medical"
+            End If
+        End With
+
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The medical record's fields, as the main window reads them back.
+    ''' </summary>
+    Private Sub SaveMedical(ByVal M As clsMeasurement)
+        With M
+            .ResponseTime = Val(txtResponseTime.Text)
+            .Co = Val(txtCO.Text)
+            .CoUnits = cmbCoUnits.SelectedIndex
+            .EcgRate = cmbEcgRate.Text
+            .EcgAxe = cmbEcgAxe.Text
+            .EcgShape = cmbEcgShape.Text
+            .CustomData1 = txtCustomData1.Text
+            .CustomData2 = txtCustomData2.Text
+            .CustomData3 = txtCustomData3.Text
+            .CustomData4 = txtCustomData4.Text
+            .CustomData5 = txtCustomData5.Text
+            .CustomData6 = txtCustomData6.Text
+            .CustomData7 = txtCustomData7.Text
+
+            .SystolicPressure = Val(txtSystolicPressure.Text)
+            .DiastolicPressure = Val(txtDiastolicPressure.Text)
+            .Pulse = Val(txtPulse.Text)
+            .Trig = Val(txtTrig.Text)
+
+            .B12 = Val(txtB12.Text)
+            .FolicAcid = Val(txtFolicAcid.Text)
+            .Ferritin = Val(txtFerritin.Text)
+            .VitaminD = Val(txtVitaminD.Text)
+
+            .SitUps = Val(txtSitUps.Text)
+            .HandGrip = Val(txtHandGrip.Text)
+            .Pushups = Val(txtPushups.Text)
+            .LungCapacity = Val(txtLungCapacity.Text)
+            .ElasticityRange = Val(txtElasticityRange.Text)
+
+            .History = chkHistory.CheckState
+            .Smoker = chkSmoker.CheckState
+            .Glucose = Val(txtGlucose.Text)
+            .GlucoseUnits = cmbGlucoseUnits.SelectedIndex
+            .CholesterolTotal = Val(txtCholesterolTotal.Text)
+            .CholesterolHDL = Val(txtCholesterolHDL.Text)
+            .CholesterolLDL = Val(txtCholesterolLDL.Text)
+            .HbA1c = Val(txtHbA1c.Text)
+            .HbA1cUnits = cmbHbA1cUnits.SelectedIndex
+            .Oxigen = Val(txtOxigen.Text)
+
+            .Drugs = List2Text(lstDrugs)
+            .FoodAdditive = List2Text(lstFoodAdditive)
+            .MoreDetails = txtMoreDetails.Text
+
+            .AerobicVo2Max = Val(txtAerobicVo2Max.Text)
+            .AerobicTargetPulse = Val(txtAerobicTargetPulse.Text)
+            .AerobicRank = txtAerobicRank.Text
+        End With
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Reads the body fat with the unit on the configured COM port, resetting the unit first when the
+    ''' session has no zero yet, for the user and the weight typed. A reset that fails has shown its
+    ''' message; a failed or cancelled reading leaves the field as it was.
+    ''' </summary>
+    Private Sub btnReadBodyFat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadBodyFat.Click
+        Dim Instrument As New frmInstrumentMeasurement
+
+        TMP.UserID = CurrentUser.UserID
+        TMP.Weight = Val(txtWeight.Text)
+        TMP.MeasurementType = CurrentUser.MeasurementType
+        If AddType = 1 Then TMP.MeasurementType = Measurement.MeasurementType
+
+        Cursor = Cursors.WaitCursor
+        If Instrument.InstrumentRead(TMP) AndAlso Instrument.subjectData.sampleBF > 0 Then
+            ' Str writes the decimal point that Val reads back.
+            txtBodyFat.Text = Trim(Str(Round(Instrument.subjectData.sampleBF, 1)))
+        End If
+        Cursor = Cursors.Default
+        Instrument.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' A menu anamnesis: what the user eats now, built in the food builder.
+    ''' </summary>
+    Private Sub btnFoodLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFoodLog.Click
+        Dim Frm As New frmFoodBuild
+        Frm.CurrentUser = CurrentUser
+        Frm.mnuAnamnesis.Checked = True
+        Frm.lstBoxMedical.Visible = False
+        If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddFoodMenu(Frm)
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the menu the food builder returns as a new "FoodMenu" record, marked "(א)" as an
+    ''' anamnesis, the way the main window keeps an edited menu.
+    ''' </summary>
+    Public Sub AddFoodMenu(ByVal Frm As frmFoodBuild)
+        With New clsMeasurement(DBConnectUser, DBConnectStat)
+            .UserID = CurrentUser.UserID
+            .AddDate = Now
+            .Insert()
+            .FoodMenu = Frm.txtDays
+            .Hidden = "FoodMenu"
+            .Recommendation = ""
+            If Frm.mnuAnamnesis.Checked Then .Recommendation = "(א)"
+            If Frm.Imported Then .Recommendation &= " מקובץ"
+            .Summary = Frm.txtRecommendations.Text
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' A physical-activity anamnesis: the user's week of activities, built in the activities builder.
+    ''' </summary>
+    Private Sub btnActLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActLog.Click
+        Dim Frm As New frmActivitiesBuild
+        Frm.CurrentUser = CurrentUser
+        If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddActivities(Frm)
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the week the activities builder returns as a new "Fitness" record: its days joined by
+    ''' "&lt;" in FoodMenu, as the builder exports them.
+    ''' </summary>
+    Public Sub AddActivities(ByVal Frm As frmActivitiesBuild)
+        With New clsMeasurement(DBConnectUser, DBConnectStat)
+            .UserID = CurrentUser.UserID
+            .AddDate = Now
+            .Insert()
+            .FoodMenu = Join(Frm.txtDays, "<")
+            .Hidden = "Fitness"
+            .Recommendation = "(א)"
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' The general documents, kept in the Documents folder beside the program.
+    ''' </summary>
+    Private Sub cmdDocuments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDocuments.Click
+        ExecuteFile("Documents")
+    End Sub
+
+    ''' <summary>
+    ''' The recommendation tab, when shown, works out its figures from what was typed: the current
+    ''' weight, fat, RMR and calorie balance (food from the last menu, else the computed intake), the
+    ''' recommended fat and weight, the food calories that lead there when none are typed, and the
+    ''' weeks it takes. A typed RMR, else the last manual one, scales the computed calories.
+    ''' </summary>
+    Private Sub tbcMain_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbcMain.SelectedIndexChanged
+        If Not tbcMain.SelectedTab Is tbpTreatments Then Exit Sub
+
+        With TMP
+            .UserID = CurrentUser.UserID
+            .Height = Val(txtHeight.Text)
+            .Weight = Val(txtWeight.Text)
+            .BodyFat = Val(txtBodyFat.Text)
+            If .BodyFat = 0 Then .BodyFat = OldBodyFat
+
+            Dim RMR As Double = Val(txtBMR.Text)
+            If RMR = 0 Then RMR = OldManuBMR
+            If RMR = 0 Then RMR = .CalcBMRWithFat
+            RatioRMR = RMR / .CalcBMRWithFat
+            CalK = .CalcOptimalK * RatioRMR
+
+            Dim FoodCal As Double = MenuCal
+            If FoodCal = 0 Then FoodCal = .CIntake * RatioRMR
+            TotalEnergy = FoodCal - (RMR + CalAct)
+            txtOldWeight.Text = Format(.Weight, "0.0")
+            txtOldFat.Text = Format(.BodyFat, "0.0")
+            txtCalcRMR.Text = Format(RMR, "0")
+            txtOldFoodCal.Text = Format(FoodCal, "0")
+            txtOldActCal.Text = Format(CalAct, "0")
+            txtTotalEnergy.Text = Format(TotalEnergy, "0")
+
+            Dim OptimalWeight As Double = .CalcOptimalWeight
+            txtOptimalFat.Text = Format(.CalcOptimalFat, "0.0")
+            txtNewWeight.Text = Format(OptimalWeight, "0.0")
+            ' Toward the optimal weight by CalK a day, as the main window's menu recommendation does.
+            If Val(txtNewFoodCal.Text) = 0 Then
+                GapCal = .CIntake * RatioRMR
+                If Round(.Weight) > Round(OptimalWeight) Then GapCal -= CalK
+                If Round(.Weight) < Round(OptimalWeight) Then GapCal += CalK
+                txtNewFoodCal.Text = Format(GapCal, "0")
+            End If
+            If Val(txtNewActCal.Text) = 0 Then txtNewActCal.Text = Format(CalAct, "0")
+            ActivitiesCal = Val(txtNewActCal.Text)
+            GapTotal = Val(txtNewFoodCal.Text) - (RMR + ActivitiesCal)
+            txtNewTotalEnergy.Text = Format(GapTotal, "0")
+
+            txtOptimalTime.Text = Format(.CalcOptimalTime / RatioRMR, "0")
+            txtChangeRate.Text = Format(CalK / 1101.3, "0.00") & " ק""ג בשבוע"
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Keeps only the digits and one decimal point of a number field.
+    ''' </summary>
+    Private Sub NumberOnly(ByVal Box As TextBox)
+        Dim Number As String = FloatOnly(Box.Text)
+        If Number <> Box.Text Then
+            Box.Text = Number
+            Box.SelectionStart = Box.TextLength
+        End If
+    End Sub
+
+    Private Sub txtHeight_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtHeight.TextChanged, txtWeight.TextChanged, txtBodyFat.TextChanged
+        NumberOnly(sender)
+    End Sub
+
+    ''' <summary>
+    ''' A value past its bound in mdlGlobal is marked red: cholesterol above (as Has_HighCholesterol*),
+    ''' HDL below the bound of the user's gender, pressure at or above (as Has_HighPressure). An empty
+    ''' field is not marked.
+    ''' </summary>
+    Private Sub txtCholesterolTotal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCholesterolTotal.TextChanged, txtCholesterolLDL.TextChanged, txtCholesterolHDL.TextChanged, txtSystolicPressure.TextChanged, txtDiastolicPressure.TextChanged
+        Dim Box As TextBox = sender
+        Dim Value As Double
+        Dim OutOfRange As Boolean
+
+        NumberOnly(Box)
+        Value = Val(Box.Text)
+        If Box Is txtCholesterolTotal Then
+            OutOfRange = Value > UBndCholesterolTotal
+        ElseIf Box Is txtCholesterolLDL Then
+            OutOfRange = Value > UBndCholesterolLDL
+        ElseIf Box Is txtCholesterolHDL Then
+            If CurrentUser.Gender = enmGender.Female Then
+                OutOfRange = Value < LBndCholesterolHDLWomen
+            Else
+                OutOfRange = Value < LBndCholesterolHDLMen
+            End If
+            OutOfRange = OutOfRange And Value <> 0
+        ElseIf Box Is txtSystolicPressure Then
+            OutOfRange = Value >= UBndSystolic
+        Else
+            OutOfRange = Value >= UBndDiastolic
+        End If
+
+        If OutOfRange Then Box.ForeColor = Color.Red Else Box.ForeColor = Color.Black
+    End Sub
+
+    Private Sub txtPulse_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPulse.TextChanged, txtVitaminD.TextChanged
+        NumberOnly(sender)
+    End Sub
+
+    ''' <summary>
+    ''' The average of the other measuring methods becomes the body fat.
+    ''' </summary>
+    Private Sub txtMethodsAverage_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMethodsAverage.DoubleClick
+        txtBodyFat.Text = txtMethodsAverage.Text
+    End Sub
 End Class

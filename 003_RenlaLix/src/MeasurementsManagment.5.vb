@@ -282,6 +282,26 @@ Partial Public Class MeasurementsManagment
 		
 	End Sub
 	
+	Private Sub btnAddMeasurement_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddMeasurement.Click
+		
+		Dim Ad As New AddMeasurement
+		Ad.StartPosition = FormStartPosition.CenterScreen
+		Ad.CurrentUser = CurrentUser
+		If Not GetLastMeasurement Is Nothing Then
+			Ad.OldBodyFat = GetLastMeasurement.BodyFat
+			Ad.OldManuBMR = GetLastMeasurement.ManuBMR
+		End If
+		Ad.MenuCal = GetCalFood()
+		Ad.CalAct = GetCalAct()
+		Ad.AddType = 0 'New measurement
+		
+		If Ad.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+			LoadMeasurements()
+			UpdateMeasurementList()
+		End If
+		
+	End Sub
+	
 	Private Sub lstvwMeasurements_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstvwMeasurements.MouseDown
 		If e.Button = System.Windows.Forms.MouseButtons.Right Then
 			If MeasurementCOL.Count = 0 Then

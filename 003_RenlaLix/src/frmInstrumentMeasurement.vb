@@ -18,11 +18,6 @@ Public Class frmInstrumentMeasurement
     Public WithEvents Reading As New clsReading
     Public WithEvents MessageReset As frmMessageReset
     Public WithEvents MessageScan As frmMessageScan
-    ''' <summary>
-    ''' A Thread can be started only once, so Reset_ShowResetMessage replaces this object once it
-    ''' has left the Unstarted state.
-    ''' </summary>
-    Public thrShowResetMessage As New Thread(AddressOf ShowResetMessage) ' Message thread
     Public subjectData As SUBJ_DATA_100
 
     Public Sub New()
@@ -179,22 +174,18 @@ Public Class frmInstrumentMeasurement
     Sub ShowResetMessage()
 
         MessageReset.StartPosition = FormStartPosition.CenterScreen
-        MessageReset.ShowDialog()
+        MessageReset.Show()
 
     End Sub
 
     ''' <summary>
-    ''' ShowDialog runs on its own thread so the reset code raising this event is not blocked.
+    ''' The message is modeless, so the reset code raising this event is not blocked; its DoEvents
+    ''' keep the message's Cancel working.
     ''' </summary>
     Private Sub Reset_ShowResetMessage() Handles Reset.ShowResetMessage
 
-        ' A thread can only be started once
-        If (thrShowResetMessage.ThreadState And System.Threading.ThreadState.Unstarted) = 0 Then
-            thrShowResetMessage = New Thread(AddressOf ShowResetMessage)
-        End If
-
         ' Show the user the message on how to reset the unit
-        thrShowResetMessage.Start()
+        ShowResetMessage()
 
     End Sub
 
@@ -217,19 +208,19 @@ Public Class frmInstrumentMeasurement
     End Sub
 
     ''' <summary>
-    ''' The key is built from type and scan number, e.g. Regular1 with scan 2 gives
-    ''' "Unit.MeasurementMessages.Regular.2". Regular1 and Regular2 share keys; other types keep the
+    ''' The key is built from type and scan number, e.g. Normal with scan 2 gives
+    ''' "Unit.MeasurementMessages.Regular.2". Normal and Athletic_1 share keys; other types keep the
     ''' previous text.
     ''' </summary>
     Private Sub Reading_ShowScanMessage(ByVal ScanNumber As Integer, ByVal MeasurementType As global.Dordania.Global.Types.enmMeasurementType) Handles Reading.ShowScanMessage
 
         ' Change message on text block
-        If MeasurementType = global.Dordania.Global.Types.enmMeasurementType.Regular1 _
-                                            Or MeasurementType = global.Dordania.Global.Types.enmMeasurementType.Regular2 Then
+        If MeasurementType = global.Dordania.Global.Types.enmMeasurementType.Normal _
+                                            Or MeasurementType = global.Dordania.Global.Types.enmMeasurementType.Athletic_1 Then
 
             MessageScan.lblMessageScan.Text = GetSystemMessage("Unit.MeasurementMessages.Regular." & ScanNumber.ToString)
 
-        ElseIf MeasurementType = global.Dordania.Global.Types.enmMeasurementType.Athletic3 Then
+        ElseIf MeasurementType = global.Dordania.Global.Types.enmMeasurementType.Athletic_3 Then
 
             MessageScan.lblMessageScan.Text = GetSystemMessage("Unit.MeasurementMessages.Athletic3." & ScanNumber.ToString)
 

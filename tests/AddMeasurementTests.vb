@@ -1,0 +1,212 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Dordania.Application.DB.Interface
+Imports RenlaLix
+Imports Xunit
+
+''' <summary>
+''' The measurement dialog through its own handlers on its real controls, on fresh databases. A dialog or
+''' message the program shows modally is answered, as a user would, from a timer that ticks in its loop.
+''' </summary>
+<Collection("Current folder")>
+Public Class AddMeasurementTests
+
+    Private Shared Function Find(Of T As Control)(ByVal Form As Form, ByVal Name As String) As T
+        Return DirectCast(Form.Controls.Find(Name, True)(0), T)
+    End Function
+
+    Private Shared Sub WhenShown(ByVal FormType As String, ByVal Answer As Action(Of Form))
+        Dim Timer As New Timer With {.Interval = 100}
+        AddHandler Timer.Tick, Sub()
+                                   For Each F As Form In Application.OpenForms
+                                       If F.GetType().Name = FormType AndAlso F.Visible Then
+                                           Timer.Dispose()
+                                           Answer(F)
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        Timer.Start()
+    End Sub
+
+    Private Shared Function Dialog(ByVal Window As MeasurementsManagment, ByVal AddType As Integer, Optional ByVal Locked As Boolean = False) As AddMeasurement
+        Dialog = New AddMeasurement With {.CurrentUser = Window.CurrentUser, .AddType = AddType, .Locked = Locked}
+        Dialog.Show()
+    End Function
+
+    <Fact>
+    Public Sub MeasurementAddedFromTheMainWindowIsListedAndUpdatesTheUser()
+        Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
+            Window.Show()
+            WhenShown("AddMeasurement", Sub(Add)
+                                            Find(Of TextBox)(Add, "txtWeight").Text = "82"
+                                            Find(Of TextBox)(Add, "txtComments").Text = "בוקר"
+                                            Find(Of Button)(Add, "btnSave").PerformClick()
+                                        End Sub)
+            Find(Of Button)(Window, "btnAddMeasurement").PerformClick()
+
+            Assert.Equal("82.0", Find(Of ListView)(Window, "lstvwMeasurements").Items(0).SubItems(8).Text)
+            ' The object data went in under the new row's id.
+            Assert.Equal("בוקר", Window.GetLastMeasurement().Comments)
+            Dim User As New clsUser(Window.CurrentUser.DBConnect, Window.CurrentUser.DBConnectStat)
+            User.LoadFirst()
+            Assert.Equal(82.0!, User.Weight)
+            Assert.Equal(175.0!, User.Height)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MeasurementOpenedByDoubleClickIsUpdatedNotAdded()
+        Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
+            Dim M As New clsMeasurement(Window.CurrentUser.DBConnect, Window.CurrentUser.DBConnectStat)
+            M.UserID = Window.CurrentUser.UserID
+            M.AddDate = #3/1/2024#
+            M.Height = 175 : M.Weight = 80 : M.BodyFat = 24
+            M.Insert()
+            Window.Show()
+            Dim List As ListView = Find(Of ListView)(Window, "lstvwMeasurements")
+            List.Items(0).Selected = True
+            Dim Shown As String = Nothing
+            WhenShown("AddMeasurement", Sub(Edit)
+                                            Shown = Find(Of TextBox)(Edit, "txtWeight").Text
+                                            Find(Of TextBox)(Edit, "txtWeight").Text = "78"
+                                            Find(Of Button)(Edit, "btnSave").PerformClick()
+                                        End Sub)
+            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(List, {EventArgs.Empty})
+
+            Assert.Equal("80", Shown)
+            Assert.Equal(1, Window.CurrentUser.GetMeasurements().Count)
+            Assert.Equal("78.0", List.Items(0).SubItems(8).Text)
+            Assert.Equal(#3/1/2024#, Window.GetLastMeasurement().AddDate)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MedicalRecordIsAddedThenViewedReadOnly()
+        Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
+            Dim Add As AddMeasurement = Dialog(Window, 2)
+            Find(Of TextBox)(Add, "txtPulse").Text = "66"
+            Find(Of CheckBox)(Add, "chkSmoker").Checked = True
+            ' An empty field is stored as 0.
+            Find(Of TextBox)(Add, "txtCholesterolLDL").Text = ""
+            Find(Of Button)(Add, "btnSave").PerformClick()
+
+            Dim M As clsMeasurement = Window.CurrentUser.GetMeasurements()(0)
+            Assert.Equal("Medical", M.Hidden)
+            Assert.Equal(66.0, M.Pulse)
+            Assert.Equal(1.0, M.Smoker)
+            Assert.Equal(0.0, M.CholesterolLDL)
+
+            Using View As AddMeasurement = Dialog(Window, 2, True)
+                Assert.True(Find(Of TextBox)(View, "txtPulse").ReadOnly)
+                Assert.False(Find(Of CheckBox)(View, "chkSmoker").Enabled)
+                Assert.True(Find(Of Button)(View, "btnCancel").Enabled)
+                ' A medical record has no measurement tab.
+                Assert.Empty(View.Controls.Find("txtWeight", True))
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' 80.5 kg with 25% fat for the seeded man: lean 60.4 kg, RMR 500 + 22 * 60.375; his fat band
+    ''' tops at 20% (Static.mdb), so the optimal weight keeps the lean mass at 80% of it.
+    ''' </summary>
+    <Fact>
+    Public Sub RecommendationsAreWorkedOutFromWhatWasTyped()
+        Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
+            Using Add As AddMeasurement = Dialog(Window, 0)
+                Find(Of TextBox)(Add, "txtWeight").Text = "80.5"
+                Find(Of TextBox)(Add, "txtBodyFat").Text = "25"
+                Find(Of TabControl)(Add, "tbcMain").SelectedIndex = 0
+
+                Assert.Equal("80.5", Find(Of TextBox)(Add, "txtOldWeight").Text)
+                Assert.Equal("1828", Find(Of TextBox)(Add, "txtCalcRMR").Text)
+                Assert.Equal("20.0", Find(Of TextBox)(Add, "txtOptimalFat").Text)
+                Assert.Equal("75.5", Find(Of TextBox)(Add, "txtNewWeight").Text)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ValuesPastTheirBoundsAreMarkedAndFieldsTakeNumbersOnly()
+        Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
+            Using Add As AddMeasurement = Dialog(Window, 2)
+                ' Each field with its last unmarked and first marked value; the user is a man.
+                For Each Bound As String() In {({"txtCholesterolTotal", "200", "201"}), ({"txtCholesterolLDL", "130", "131"}),
+                                               ({"txtCholesterolHDL", "40", "39"}), ({"txtSystolicPressure", "129", "130"}),
+                                               ({"txtDiastolicPressure", "84", "85"})}
+                    Dim Box As TextBox = Find(Of TextBox)(Add, Bound(0))
+                    Box.Text = Bound(1)
+                    Assert.NotEqual(Drawing.Color.Red, Box.ForeColor)
+                    Box.Text = Bound(2)
+                    Assert.Equal(Drawing.Color.Red, Box.ForeColor)
+                Next
+                Dim HDL As TextBox = Find(Of TextBox)(Add, "txtCholesterolHDL")
+                HDL.Text = ""
+                Assert.NotEqual(Drawing.Color.Red, HDL.ForeColor)
+                Add.CurrentUser.Gender = Dordania.Global.Types.enmGender.Female
+                HDL.Text = "49"
+                Assert.Equal(Drawing.Color.Red, HDL.ForeColor)
+                HDL.Text = "50"
+                Assert.NotEqual(Drawing.Color.Red, HDL.ForeColor)
+
+                Dim Pulse As TextBox = Find(Of TextBox)(Add, "txtPulse")
+                Pulse.Text = "6a6.5.1"
+                Assert.Equal("66.51", Pulse.Text)
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The reset pings COM1 first: with no unit there, its message; with the stand-in unit, a reset and
+    ''' the one scan of the man's normal type give 004's value for 80 kg and 175 cm: 20 + 10 log10(3)
+    ''' - 5 log10(2) + 8 (80 * 2.2046 / 100 - 1.5) - 20 (175 / 2.54 / 100 - 0.66) + 0.5 = 25.296.
+    ''' </summary>
+    <Fact>
+    Public Sub BodyFatIsReadFromTheUnitAndWithoutItThePingErrorShows()
+        Dim Before As String = Environment.GetEnvironmentVariable("COM1")
+        Try
+            Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
+                Using Add As AddMeasurement = Dialog(Window, 0)
+                    Dim BodyFat As TextBox = Find(Of TextBox)(Add, "txtBodyFat")
+                    Find(Of TextBox)(Add, "txtWeight").Text = "80"
+
+                    Environment.SetEnvironmentVariable("COM1", Environment.GetEnvironmentVariable("COM" & StandInUnit.NoUnitPort))
+                    Dim Message As String = Nothing
+                    WhenShown("MessageBoxForm", Sub(Box)
+                                                    Message = Box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Box)
+                                                    Box.Close()
+                                                End Sub)
+                    Find(Of Button)(Add, "btnReadBodyFat").PerformClick()
+                    Assert.Equal("אין תקשורת עם היחידה. יש לבדוק את החיבור", Message)
+                    Assert.Equal("", BodyFat.Text)
+
+                    Environment.SetEnvironmentVariable("COM1", Environment.GetEnvironmentVariable("COM" & StandInUnit.Port))
+                    Find(Of Button)(Add, "btnReadBodyFat").PerformClick()
+                    Assert.Equal("25.3", BodyFat.Text)
+                End Using
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("COM1", Before)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The week the activities builder returns is kept as the record the main window lists under
+    ''' activities (the builders' own dialogs are the issue "The food menu builder"'s).
+    ''' </summary>
+    <Fact>
+    Public Sub ActivityAnamnesisIsKeptAsTheListedWeek()
+        Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
+            Using Add As AddMeasurement = Dialog(Window, 2), Week As New frmActivitiesBuild
+                Week.txtDays(0) = "כללי;הליכה;30;100;0.05|"
+                Add.AddActivities(Week)
+            End Using
+            Window.Show()
+
+            Assert.Single(Find(Of ListView)(Window, "lstvFitness").Items)
+            Assert.Equal("כללי;הליכה;30;100;0.05|<<<<<<<", Window.GetLastFitness().FoodMenu)
+        End Using
+    End Sub
+
+End Class
