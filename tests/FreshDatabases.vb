@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 
 ''' <summary>
 ''' Fresh copies of the built Static.mdb, User.mdb and FoodList.mdb in a new folder made the current one,
@@ -16,6 +17,13 @@ Public Class FreshDatabases
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Name), Path.Combine(Folder, Name))
         Next
         Environment.CurrentDirectory = Folder
+        ' The program opens its databases once (InitializeDBConnect): these copies get them opened anew.
+        Dim Globals As Type = GetType(RenlaLix.mdlStart).Assembly.GetType("RenlaLix.mdlGlobal")
+        For Each Name As String In {"DBConnectStat", "DBConnectUser"}
+            Dim Field As FieldInfo = Globals.GetField(Name)
+            If Field.GetValue(Nothing) IsNot Nothing Then Field.GetValue(Nothing).CloseConn()
+            Field.SetValue(Nothing, Nothing)
+        Next
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -305,6 +305,10 @@ Partial Public Class MeasurementsManagment
 		End If
 	End Sub
 	
+	Private Sub btnDeleteMeasurement_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteMeasurement.Click
+		lstvwMeasurements_MouseDown(sender, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+	End Sub
+	
 	Private Sub btnViewAkuma_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		If MeasurementCOL.Count = 0 Then
 			MsgBox("לא קיימות מדידות")
@@ -399,7 +403,7 @@ Partial Public Class MeasurementsManagment
 	''' Index i of radShow maps to panel i (0 medical to 4 questionnaire), so the array must hold
 	''' five buttons in that order.
 	''' </summary>
-	Private Sub radShow1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radShow1.Click, radShow2.Click, radShow5.Click
+	Private Sub radShow1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radShow1.Click, radShow2.Click, radShow3.Click, radShow4.Click, radShow5.Click
 		Dim To_Show, I As Integer
 		Dim Sender_Index As Integer = GetIndexOf(sender, radShow)
 		
@@ -439,7 +443,26 @@ Partial Public Class MeasurementsManagment
 		End Select
 	End Sub
 	
-	Private Sub lstvMedical_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	''' <summary>
+	''' The panel follows the checked button. The designer checks radShow1 before MakeArrays has run.
+	''' </summary>
+	Private Sub radShow1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radShow1.CheckedChanged, radShow5.CheckedChanged
+		If CType(sender, RadioButton).Checked AndAlso radShow(0) IsNot Nothing Then radShow1_Click(sender, e)
+	End Sub
+	
+	Private Sub lstvQuestionnaire_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstvQuestionnaire.DoubleClick
+		If GetSelected(lstvQuestionnaire) Is Nothing Then Exit Sub
+		
+		Dim F As New frmQuestionnaire(CurrentUser, GetSelected(lstvQuestionnaire))
+		F.ShowDialog(Me)
+		LoadMeasurements()
+		UpdateMeasurementList()
+	End Sub
+	
+	Private Sub lstvQuestionnaire_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstvQuestionnaire.SelectedIndexChanged
+	End Sub
+	
+	Private Sub lstvMedical_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstvMedical.DoubleClick
 		If GetSelectedMedical Is Nothing Then Exit Sub
 		If GetSelectedMedicals.Count <> 1 Then Exit Sub
 		
@@ -521,7 +544,7 @@ Partial Public Class MeasurementsManagment
 		
 	End Sub
 	
-	Private Sub lstvFoodMenus_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub lstvFoodMenus_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstvFoodMenus.DoubleClick
 		
 		If GetSelectedFood Is Nothing Then Exit Sub
 		If GetSelectedFoods.Count <> 1 Then Exit Sub

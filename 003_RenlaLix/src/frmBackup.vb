@@ -33,9 +33,9 @@ Public Class frmBackup
             Dim sr As New StreamReader(ActivePath & fl, System.Text.Encoding.UTF8)
             a = Replace(fl, ".txt", "") & vbTab & sr.ReadLine
             lstFiles.Items.Add(a)
-            ' lastFile takes the number of the last file Dir$ returns, not the largest, and a name
+            ' lastFile takes the largest number, whatever order Dir$ returns the files in; a name
             ' that is not numeric gives 0. With an empty folder the next number is 1.
-            lastFile = Val(Replace(fl, ".txt", ""))
+            lastFile = Math.Max(lastFile, Val(Replace(fl, ".txt", "")))
             fl = Dir$()
             sr.Close()
         Loop

@@ -293,6 +293,8 @@ Module mdlGlobal
         exec.StartInfo.FileName = FileName
         exec.StartInfo.UseShellExecute = True
         exec.StartInfo.RedirectStandardOutput = False
+        ' Mono opens no document itself: the desktop's opener does, given the full path.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then exec.StartInfo = New ProcessStartInfo("xdg-open", """" & IO.Path.GetFullPath(FileName.Replace("\", "/")) & """") With {.UseShellExecute = False}
         exec.Start()
 
     End Function
