@@ -33,6 +33,7 @@ Public Class FakeOpener
     Public Sub Dispose() Implements IDisposable.Dispose
         Environment.SetEnvironmentVariable("PATH", PathBefore)
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Nothing)
+        Directory.Delete(Folder, True)
     End Sub
 
 End Class
