@@ -82,14 +82,18 @@ Public Class AddMeasurementTests
     End Sub
 
     <Fact>
-    Public Sub MedicalRecordIsAddedThenViewedReadOnly()
+    Public Sub MedicalRecordIsAddedFromThePanelMenuThenViewedReadOnly()
         Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
-            Dim Add As AddMeasurement = Dialog(Window, 2)
-            Find(Of TextBox)(Add, "txtPulse").Text = "66"
-            Find(Of CheckBox)(Add, "chkSmoker").Checked = True
-            ' An empty field is stored as 0.
-            Find(Of TextBox)(Add, "txtCholesterolLDL").Text = ""
-            Find(Of Button)(Add, "btnSave").PerformClick()
+            Window.Show()
+            WhenShown("AddMeasurement", Sub(Add)
+                                            Find(Of TextBox)(Add, "txtPulse").Text = "66"
+                                            Find(Of CheckBox)(Add, "chkSmoker").Checked = True
+                                            ' An empty field is stored as 0.
+                                            Find(Of TextBox)(Add, "txtCholesterolLDL").Text = ""
+                                            Find(Of Button)(Add, "btnSave").PerformClick()
+                                        End Sub)
+            ' "Add new" on the medical panel, shown at start.
+            DirectCast(Dialogs.Part(Window, "mnuAdd"), MenuItem).PerformClick()
 
             Dim M As clsMeasurement = Window.CurrentUser.GetMeasurements()(0)
             Assert.Equal("Medical", M.Hidden)
@@ -97,13 +101,19 @@ Public Class AddMeasurementTests
             Assert.Equal(1.0, M.Smoker)
             Assert.Equal(0.0, M.CholesterolLDL)
 
-            Using View As AddMeasurement = Dialog(Window, 2, True)
-                Assert.True(Find(Of TextBox)(View, "txtPulse").ReadOnly)
-                Assert.False(Find(Of CheckBox)(View, "chkSmoker").Enabled)
-                Assert.True(Find(Of Button)(View, "btnCancel").Enabled)
-                ' A medical record has no measurement tab.
-                Assert.Empty(View.Controls.Find("txtWeight", True))
-            End Using
+            Dim Medical As ListView = Find(Of ListView)(Window, "lstvMedical")
+            Medical.Items(0).Selected = True
+            Dim Seen As New List(Of Boolean)
+            WhenShown("AddMeasurement", Sub(View)
+                                            Seen.Add(Find(Of TextBox)(View, "txtPulse").ReadOnly)
+                                            Seen.Add(Not Find(Of CheckBox)(View, "chkSmoker").Enabled)
+                                            Seen.Add(Find(Of Button)(View, "btnCancel").Enabled)
+                                            ' A medical record has no measurement tab.
+                                            Seen.Add(View.Controls.Find("txtWeight", True).Length = 0)
+                                            View.Close()
+                                        End Sub)
+            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Medical, {EventArgs.Empty})
+            Assert.Equal({True, True, True, True}, Seen)
         End Using
     End Sub
 

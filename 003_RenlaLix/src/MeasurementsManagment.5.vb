@@ -5,7 +5,7 @@ Imports Graphing.V2.Render
 Partial Public Class MeasurementsManagment
 	Inherits System.Windows.Forms.Form
 	
-	Private Sub btnViewFoodMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub btnViewFoodMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
 		If lstvFoodMenus.Items.Count = 0 Then
 			MsgBox("לא קיימים תפריטים")
 		Else
@@ -564,7 +564,7 @@ Partial Public Class MeasurementsManagment
 		
 	End Sub
 	
-	Private Sub lstvFoodMenus_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstvFoodMenus.DoubleClick
+	Private Sub lstvFoodMenus_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstvFoodMenus.DoubleClick, mnuUpdate.Click
 		
 		If GetSelectedFood Is Nothing Then Exit Sub
 		If GetSelectedFoods.Count <> 1 Then Exit Sub

@@ -174,6 +174,50 @@ Partial Public Class MeasurementsManagment
         Return Result
     End Function
 
+    ''' <summary>
+    ''' The panel lists' menu, "add new": a record of the shown panel's kind. Menus and weeks of
+    ''' activities are kept as the measurement dialog keeps its anamneses.
+    ''' </summary>
+    Private Sub mnuAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAdd.Click
+        Using Ad As New AddMeasurement
+            Ad.CurrentUser = CurrentUser
+            If lstvQuestionnaire.Visible Then
+                Dim F As New frmQuestionnaire(CurrentUser)
+                F.ShowDialog(Me)
+            ElseIf lstvFoodMenus.Visible Then
+                Dim Frm As New frmFoodBuild
+                Frm.CurrentUser = CurrentUser
+                If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then Ad.AddFoodMenu(Frm)
+            ElseIf lstvFitness.Visible Then
+                Dim Frm As New frmActivitiesBuild
+                Frm.CurrentUser = CurrentUser
+                If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then Ad.AddActivities(Frm)
+            Else
+                Ad.AddType = If(lstvExercise.Visible, 3, 2)
+                Ad.ShowDialog(Me)
+            End If
+        End Using
+        LoadMeasurements()
+        UpdateMeasurementList()
+    End Sub
+
+    ''' <summary>
+    ''' The panel lists' menu, "delete": the selected record of the shown panel, once confirmed.
+    ''' </summary>
+    Private Sub mnuDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDel.Click
+        For Each List As ListView In New ListView() {lstvMedical, lstvFoodMenus, lstvFitness, lstvQuestionnaire, lstvExercise}
+            If List.Visible Then
+                If GetSelected(List) Is Nothing Then
+                    MsgBox(GetSystemMessage("MeasurementsManagement.DeleteMeasurement.NoMeasurementSelected"))
+                ElseIf MsgBox(GetSystemMessage("MeasurementsManagement.DeleteMeasurement.ConfirmAgain"), MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.Yes Then
+                    GetSelected(List).DeleteAllMyInfo()
+                    LoadMeasurements()
+                    UpdateMeasurementList()
+                End If
+            End If
+        Next
+    End Sub
+
 #Region "Meals (as frmFoodBuild)"
     Private Sub StringToMeals(ByVal txtDays As String)
         If txtDays = "" Then Exit Sub
