@@ -219,4 +219,19 @@ Public Class AddMeasurementTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MethodsAverageGoesToBodyFatAndDocumentsOpenTheirFolder()
+        Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow(), Opener As New FakeOpener()
+            Using Add As AddMeasurement = Dialog(Window, 0)
+                Find(Of TextBox)(Add, "txtMethodsAverage").Text = "22.5"
+                GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find(Of TextBox)(Add, "txtMethodsAverage"), {EventArgs.Empty})
+                Assert.Equal("22.5", Find(Of TextBox)(Add, "txtBodyFat").Text)
+                ' On the recommendations tab.
+                Find(Of TabControl)(Add, "tbcMain").SelectedTab = Find(Of TabPage)(Add, "tbpTreatments")
+                Find(Of Button)(Add, "cmdDocuments").PerformClick()
+                Assert.Equal(IO.Path.Combine(Fresh.Folder, "Documents"), Assert.Single(Opener.Opened(1)))
+            End Using
+        End Using
+    End Sub
+
 End Class
