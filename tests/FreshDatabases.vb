@@ -15,6 +15,8 @@ Public Class FreshDatabases
         For Each Name As String In {"Static.mdb", "User.mdb", "FoodList.mdb"}
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Name), Path.Combine(Folder, Name))
         Next
+        ' The program writes its pages and charts into ReportsTemp beside it.
+        Directory.CreateDirectory(Path.Combine(Folder, "ReportsTemp"))
         Environment.CurrentDirectory = Folder
     End Sub
 

@@ -521,7 +521,7 @@ Partial Public Class MeasurementsManagment
 		
 	End Sub
 	
-	Private Sub lstvFoodMenus_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub lstvFoodMenus_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstvFoodMenus.DoubleClick
 		
 		If GetSelectedFood Is Nothing Then Exit Sub
 		If GetSelectedFoods.Count <> 1 Then Exit Sub

@@ -348,9 +348,8 @@ Partial Public Class frmFoodBuild
 
         Next
 
-        ' This expects at least six rows, one for each food type, and compares the two columns as
-        ' text.
-        For r As Integer = 0 To 5
+        ' One row for each food type found; the two columns are compared as text.
+        For r As Integer = 0 To lstvGroups.Items.Count - 1
             Dim TmpItem As ListViewItem = lstvGroups.Items.Item(r)
             If TmpItem.SubItems.Item(2).Text = TmpItem.SubItems.Item(1).Text Then
                 TmpItem.BackColor = Color.LightSteelBlue

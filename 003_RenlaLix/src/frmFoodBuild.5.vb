@@ -340,8 +340,8 @@ Partial Public Class frmFoodBuild
         CheckActiveMeal()
         Dim DayInd As Integer = GetIndexOf(ActiveMealBox, LstViewsArray)
         With Meals(ActiveDay, DayInd)
-            Dim len As Integer = UBound(.FoodLines) + 1
-            ReDim Preserve .FoodLines(len)
+            Dim len As Integer = UBound(.FoodLines)
+            ReDim Preserve .FoodLines(len + 1)
             .FoodLines(len - 1) = New FoodLine
             .FoodLines(len - 1).Name = ClipCopy.Name
             .FoodLines(len - 1).Amount = ClipCopy.Amount

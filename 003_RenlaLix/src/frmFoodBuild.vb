@@ -31,10 +31,10 @@ Partial Public Class frmFoodBuild
     Dim TotalFoodValues() As Double
     Dim ActiveMealBox As ListView
     ''' <summary>
-    ''' Color is a structure, so ColorH, ColorP and ColorS each equal Color.Empty until assigned.
+    ''' The colours of protein, carbohydrates and fat in the calorie pie and its legend.
     ''' </summary>
-    Dim ColorH As Color
-    Dim ColorP As Color
+    Dim ColorH As Color = Color.IndianRed
+    Dim ColorP As Color = Color.Gold
     ''' <summary>
     ''' WithEvents ties the Handles clauses to the field, not to a control instance. Assigning a new
     ''' control to one of these fields unhooks the handlers from the old control and hooks them to
@@ -51,13 +51,12 @@ Partial Public Class frmFoodBuild
     Friend WithEvents mnuRecommendations As System.Windows.Forms.MenuItem
     Friend WithEvents grpRecommendations As System.Windows.Forms.GroupBox
     Friend WithEvents txtRecommendations As System.Windows.Forms.TextBox
-    Dim ColorS As Color
+    Dim ColorS As Color = Color.CornflowerBlue
     ''' <summary>
-    ''' Meals is two-dimensional and stays Nothing until it is given bounds. ReDim Preserve can
-    ''' resize only its last dimension, so changing the first dimension discards every MealBox
-    ''' already stored.
+    ''' Meals is (day 0-6, meal 0-5). ReDim Preserve can resize only its last dimension, so
+    ''' changing the first dimension discards every MealBox already stored.
     ''' </summary>
-    Dim Meals(,) As mdlGlobal.MealBox
+    Dim Meals(6, 5) As mdlGlobal.MealBox
     Private components As System.ComponentModel.IContainer
     Friend WithEvents clmhBlank As System.Windows.Forms.ColumnHeader
     Friend WithEvents clmCValue As System.Windows.Forms.ColumnHeader

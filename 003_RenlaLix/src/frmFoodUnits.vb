@@ -74,7 +74,7 @@ Public Class frmFoodUnits
         Dim i As Integer
         For i = 0 To UBound(strUnits)
             ' Split current food size to seperate term and weight
-            vssTemp = Split(strUnits(i), "=")
+            vssTemp = Split(strUnits(i).Trim(), "=")
             ' Add item to list
             UnitWt(lstUnits.Items.Count) = vssTemp(1)
             UnitName(lstUnits.Items.Count) = vssTemp(0)

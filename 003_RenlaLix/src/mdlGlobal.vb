@@ -134,7 +134,7 @@ Module mdlGlobal
 
 
             RemoveAll()
-            txts = Txt.Split(ControlChars.Cr)
+            txts = Split(Txt, vbCrLf)
             Num = txts(0)
             For i = 1 To Num
                 NewFromText(txts(i))

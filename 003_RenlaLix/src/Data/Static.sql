@@ -58,17 +58,18 @@ INSERT INTO tblHandGripRank VALUES (1, 1, 0, 150, 0, 40, 'נמוך'), (2, 1, 0, 
 CREATE TABLE tblPushupsRank (ID INTEGER PRIMARY KEY, Gender LONG, Age_Min DOUBLE, Age_Max DOUBLE, Value_Min DOUBLE, Value_Max DOUBLE, Rank TEXT);
 INSERT INTO tblPushupsRank VALUES (1, 1, 0, 150, 0, 20, 'נמוך'), (2, 1, 0, 150, 20, 1000, 'טוב'), (3, 2, 0, 150, 0, 10, 'נמוך'), (4, 2, 0, 150, 10, 1000, 'טוב');
 
--- Values 1..25 in the order of FoodList's nutrient columns (energy, protein, carbohydrates, fat, ...);
+-- Values 1..25 in the order of a food line's values and of FoodForm\FoodValues.txt (calcium, iron,
+-- sodium, cholesterol, fat, ...);
 -- NULL where there is no recommendation. Gender 3 pregnant, 4 breastfeeding.
 CREATE TABLE tblRDA (ID INTEGER PRIMARY KEY, Gender LONG, Age_Min DOUBLE, Age_Max DOUBLE,
   V1 DOUBLE, V2 DOUBLE, V3 DOUBLE, V4 DOUBLE, V5 DOUBLE, V6 DOUBLE, V7 DOUBLE, V8 DOUBLE, V9 DOUBLE, V10 DOUBLE,
   V11 DOUBLE, V12 DOUBLE, V13 DOUBLE, V14 DOUBLE, V15 DOUBLE, V16 DOUBLE, V17 DOUBLE, V18 DOUBLE, V19 DOUBLE, V20 DOUBLE,
   V21 DOUBLE, V22 DOUBLE, V23 DOUBLE, V24 DOUBLE, V25 DOUBLE);
 INSERT INTO tblRDA VALUES
-(1, 1, 0, 150, 2500, 56, 130, 80, 25, 300, 1500, 900, 1.3, 2.4, 90, 15, 38, 8, 1000, 11, 0.9, 4700, NULL, 1.2, 1.3, 16, 420, NULL, NULL),
-(2, 2, 0, 150, 2000, 46, 130, 65, 20, 300, 1500, 700, 1.3, 2.4, 75, 15, 25, 18, 1000, 8, 0.9, 4700, NULL, 1.1, 1.1, 14, 320, NULL, NULL),
-(3, 3, 0, 150, 2300, 71, 175, 75, 23, 300, 1500, 770, 1.9, 2.6, 85, 15, 28, 27, 1000, 11, 1, 4700, NULL, 1.4, 1.4, 18, 350, NULL, NULL),
-(4, 4, 0, 150, 2500, 71, 210, 80, 25, 300, 1500, 1300, 2, 2.8, 120, 19, 29, 9, 1000, 12, 1.3, 5100, NULL, 1.4, 1.6, 17, 310, NULL, NULL);
+(1, 1, 0, 150, 1000, 8, 1500, 300, 80, 25, NULL, NULL, 38, 130, 56, 900, 1.3, 2.4, 90, 15, 11, NULL, 1.2, 1.3, 420, 16, 0.9, 4700, NULL),
+(2, 2, 0, 150, 1000, 18, 1500, 300, 65, 20, NULL, NULL, 25, 130, 46, 700, 1.3, 2.4, 75, 15, 8, NULL, 1.1, 1.1, 320, 14, 0.9, 4700, NULL),
+(3, 3, 0, 150, 1000, 27, 1500, 300, 75, 23, NULL, NULL, 28, 175, 71, 770, 1.9, 2.6, 85, 15, 11, NULL, 1.4, 1.4, 350, 18, 1, 4700, NULL),
+(4, 4, 0, 150, 1000, 9, 1500, 300, 80, 25, NULL, NULL, 29, 210, 71, 1300, 2, 2.8, 120, 19, 12, NULL, 1.4, 1.6, 310, 17, 1.3, 5100, NULL);
 
 -- BMI percentiles P3, P85, P97 for children (under 18).
 CREATE TABLE tblBMI (ID INTEGER PRIMARY KEY, Gender LONG, Age_Min DOUBLE, Age_Max DOUBLE, P3 DOUBLE, P85 DOUBLE, P97 DOUBLE);
@@ -82,9 +83,9 @@ INSERT INTO tblByDivuah VALUES (1, 0, 150, 1, 35, 42, 50, 57), (2, 0, 150, 2, 30
 CREATE TABLE tblRun2000 (ID INTEGER PRIMARY KEY, Age_Min DOUBLE, Age_Max DOUBLE, Run_Min DOUBLE, Run_Max DOUBLE, VO2max DOUBLE, Rank TEXT, Level DOUBLE);
 INSERT INTO tblRun2000 VALUES (1, 20, 50, 0, 9, 52, 'מצוין', 0.8), (2, 20, 50, 9, 12, 44, 'טוב', 0.7), (3, 20, 50, 12, 1000, 36, 'חלש', 0.6);
 
--- P: energy factor of the activity.
+-- P: calories the activity burns per minute and kilogram of weight.
 CREATE TABLE tblActivity (ID INTEGER PRIMARY KEY, Theme TEXT, Activity TEXT, P DOUBLE);
-INSERT INTO tblActivity VALUES (1, 'ספורט', 'הליכה', 3.5), (2, 'ספורט', 'ריצה', 8), (3, 'עבודות בית', 'ניקיון', 3);
+INSERT INTO tblActivity VALUES (1, 'ספורט', 'הליכה', 0.06), (2, 'ספורט', 'ריצה', 0.14), (3, 'עבודות בית', 'ניקיון', 0.05);
 
 CREATE TABLE tblFoodType (FoodTypeID INTEGER PRIMARY KEY, [Group] TEXT, Title TEXT, AmountTitle TEXT, AmountFormat TEXT);
 INSERT INTO tblFoodType VALUES
