@@ -405,11 +405,10 @@ Partial Public Class frmFoodBuild
                 lstBoxMedical.Items(3).ForeColor = Color.Red
             End If
 
-            ' Rules run in sequence and the last match wins. With high pressure, row 3 ends as
-            ' 2300 even if the triglyceride or cholesterol rule set it first.
+            ' High pressure limits sodium, row 2 (value 3).
             If Has_HighPressure(GetLastMedical) Then
-                lstMoreValues.Items(3).SubItems(2).Text = "עד 2300"
-                lstMoreValues.Items(3).ForeColor = Color.Red
+                lstMoreValues.Items(2).SubItems(2).Text = "עד 2300"
+                lstMoreValues.Items(2).ForeColor = Color.Red
                 lstBoxMedical.Items(0).ForeColor = Color.Red
             End If
 
