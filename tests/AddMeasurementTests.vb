@@ -87,6 +87,17 @@ Public Class AddMeasurementTests
             Window.Show()
             WhenShown("AddMeasurement", Sub(Add)
                                             Find(Of TextBox)(Add, "txtPulse").Text = "66"
+                                            ' Two drugs and an additive typed in, the first drug deleted.
+                                            Find(Of TabControl)(Add, "tbcMain").SelectedTab = Find(Of TabPage)(Add, "tbpPhysicalCondition")
+                                            For Each Typed As String() In {({"Button1", "אספירין"}), ({"Button1", "מטפורמין"}), ({"Button4", "אומגה 3"})}
+                                                WhenShown("Form", Sub(Box)
+                                                                      Box.Controls.OfType(Of TextBox)().Single().Text = Typed(1)
+                                                                      Box.DialogResult = DialogResult.OK
+                                                                  End Sub)
+                                                Find(Of Button)(Add, Typed(0)).PerformClick()
+                                            Next
+                                            Find(Of ListBox)(Add, "lstDrugs").SelectedIndex = 0
+                                            Find(Of Button)(Add, "Button2").PerformClick()
                                             Find(Of CheckBox)(Add, "chkSmoker").Checked = True
                                             ' An empty field is stored as 0.
                                             Find(Of TextBox)(Add, "txtCholesterolLDL").Text = ""
@@ -100,6 +111,7 @@ Public Class AddMeasurementTests
             Assert.Equal(66.0, M.Pulse)
             Assert.Equal(1.0, M.Smoker)
             Assert.Equal(0.0, M.CholesterolLDL)
+            Assert.Equal("מטפורמין" & vbCrLf, M.Drugs)
 
             Dim Medical As ListView = Find(Of ListView)(Window, "lstvMedical")
             Medical.Items(0).Selected = True
@@ -110,10 +122,12 @@ Public Class AddMeasurementTests
                                             Seen.Add(Find(Of Button)(View, "btnCancel").Enabled)
                                             ' A medical record has no measurement tab.
                                             Seen.Add(View.Controls.Find("txtWeight", True).Length = 0)
+                                            Seen.Add(Find(Of ListBox)(View, "lstDrugs").Items.Cast(Of String).SequenceEqual({"מטפורמין"}))
+                                            Seen.Add(Find(Of ListBox)(View, "lstFoodAdditive").Items.Cast(Of String).SequenceEqual({"אומגה 3"}))
                                             View.Close()
                                         End Sub)
             GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Medical, {EventArgs.Empty})
-            Assert.Equal({True, True, True, True}, Seen)
+            Assert.Equal({True, True, True, True, True, True}, Seen)
         End Using
     End Sub
 
@@ -133,6 +147,23 @@ Public Class AddMeasurementTests
                 Assert.Equal("1828", Find(Of TextBox)(Add, "txtCalcRMR").Text)
                 Assert.Equal("20.0", Find(Of TextBox)(Add, "txtOptimalFat").Text)
                 Assert.Equal("75.5", Find(Of TextBox)(Add, "txtNewWeight").Text)
+
+                ' A step down of the recommended fat: the weight of 19% fat with the same lean mass.
+                Find(Of Button)(Add, "btnFatMinus").PerformClick()
+                Assert.Equal("19.0", Find(Of TextBox)(Add, "txtOptimalFat").Text)
+                Assert.Equal("74.5", Find(Of TextBox)(Add, "txtNewWeight").Text)
+                ' Food not below FoodMin; the balance is the food less RMR and the activity stepped up.
+                Find(Of TextBox)(Add, "txtNewFoodCal").Text = "820"
+                Find(Of Button)(Add, "btnFoodMinus").PerformClick()
+                Find(Of Button)(Add, "btnActPlus").PerformClick()
+                Assert.Equal("800", Find(Of TextBox)(Add, "txtNewFoodCal").Text)
+                Assert.Equal("-1078", Find(Of TextBox)(Add, "txtNewTotalEnergy").Text)
+                ' "=>" takes the current fat; the system's recommendation puts its own back.
+                Find(Of Button)(Add, "btnFatCopy").PerformClick()
+                Assert.Equal("25.0", Find(Of TextBox)(Add, "txtOptimalFat").Text)
+                Find(Of Button)(Add, "Button6").PerformClick()
+                Assert.Equal("20.0", Find(Of TextBox)(Add, "txtOptimalFat").Text)
+                Assert.Equal("0", Find(Of TextBox)(Add, "txtNewActCal").Text)
             End Using
         End Using
     End Sub
@@ -219,13 +250,29 @@ Public Class AddMeasurementTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The man's circumferences by the adult formula, 0.4125 * 100 + 0.3526 * 90 - 1.1819 * 28 - 15 =
+    ''' 24.9, then without the forearm by the waist's, at 78 kg 20.1: their average goes to body fat.
+    ''' </summary>
     <Fact>
     Public Sub MethodsAverageGoesToBodyFatAndDocumentsOpenTheirFolder()
         Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow(), Opener As New FakeOpener()
             Using Add As AddMeasurement = Dialog(Window, 0)
-                Find(Of TextBox)(Add, "txtMethodsAverage").Text = "22.5"
+                For Each Typed As String() In {({"txtWeight", "78"}), ({"txtScopeAbdomen", "90"}), ({"txtScopeButtox", "100"}), ({"txtScopeForearm", "28"})}
+                    Find(Of TextBox)(Add, Typed(0)).Text = Typed(1)
+                Next
+                Dim ByCircumferences As MenuItem = Find(Of Button)(Add, "btnReadBodyFat").ContextMenu.MenuItems(3)
+                ByCircumferences.PerformClick()
+                Find(Of TextBox)(Add, "txtScopeForearm").Text = ""
+                ByCircumferences.PerformClick()
+                Dim Methods As ListView = Find(Of ListView)(Add, "lstvMethods")
+                Assert.Equal({"24.9", "20.1"}, Methods.Items.Cast(Of ListViewItem).Select(Function(Row) Row.SubItems(1).Text))
                 GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find(Of TextBox)(Add, "txtMethodsAverage"), {EventArgs.Empty})
                 Assert.Equal("22.5", Find(Of TextBox)(Add, "txtBodyFat").Text)
+                ' "x" clears and hides them.
+                Find(Of Button)(Add, "Button7").PerformClick()
+                Assert.Empty(Methods.Items)
+                Assert.False(Find(Of GroupBox)(Add, "grpMethods").Visible)
                 ' On the recommendations tab.
                 Find(Of TabControl)(Add, "tbcMain").SelectedTab = Find(Of TabPage)(Add, "tbpTreatments")
                 Find(Of Button)(Add, "cmdDocuments").PerformClick()

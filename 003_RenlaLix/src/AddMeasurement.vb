@@ -368,6 +368,22 @@ Partial Public Class AddMeasurement
         End With
     End Sub
 
+    ''' <summary>
+    ''' "הוספה" under a list adds the name typed; "מחיקה" deletes the selected one.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, Button4.Click
+        Dim List As ListBox = IIf(sender Is Button1, lstDrugs, lstFoodAdditive)
+        Dim NewItem As String = InputBox("הוספה ל" & IIf(sender Is Button1, Label41, Label42).Text)
+
+        If NewItem <> "" Then List.Items.Add(NewItem)
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click, Button3.Click
+        Dim List As ListBox = IIf(sender Is Button2, lstDrugs, lstFoodAdditive)
+
+        If List.SelectedIndex >= 0 Then List.Items.RemoveAt(List.SelectedIndex)
+    End Sub
+
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
@@ -378,6 +394,15 @@ Partial Public Class AddMeasurement
     ''' message; a failed or cancelled reading leaves the field as it was.
     ''' </summary>
     Private Sub btnReadBodyFat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadBodyFat.Click
+        Dim Fat As Double = ReadUnit()
+        ' Str writes the decimal point that Val reads back.
+        If Fat > 0 Then txtBodyFat.Text = Trim(Str(Fat))
+    End Sub
+
+    ''' <summary>
+    ''' The unit's reading, rounded to 0.1, or 0 when it failed or was cancelled.
+    ''' </summary>
+    Private Function ReadUnit() As Double
         Dim Instrument As New frmInstrumentMeasurement
 
         TMP.UserID = CurrentUser.UserID
@@ -386,12 +411,74 @@ Partial Public Class AddMeasurement
         If AddType = 1 Then TMP.MeasurementType = Measurement.MeasurementType
 
         Cursor = Cursors.WaitCursor
-        If Instrument.InstrumentRead(TMP) AndAlso Instrument.subjectData.sampleBF > 0 Then
-            ' Str writes the decimal point that Val reads back.
-            txtBodyFat.Text = Trim(Str(Round(Instrument.subjectData.sampleBF, 1)))
-        End If
+        If Instrument.InstrumentRead(TMP) Then ReadUnit = Round(Instrument.subjectData.sampleBF, 1)
         Cursor = Cursors.Default
         Instrument.Dispose()
+    End Function
+
+    ''' <summary>
+    ''' The other measuring methods, on the right-click menu of btnReadBodyFat and of "x": the unit
+    ''' (1100 or RenlaLix), the circumferences, the caliper. Each adds a row to grpMethods.
+    ''' </summary>
+    Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click, MenuItem3.Click
+        AddMethod(ReadUnit(), CType(sender, MenuItem).Text)
+    End Sub
+
+    ''' <summary>
+    ''' With the forearm typed, the formula of the circumferences the user's gender and age call for;
+    ''' else the one of the waist (abdomen) and the weight.
+    ''' </summary>
+    Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
+        If Val(txtScopeForearm.Text) > 0 Then
+            AddMethod(CalcFatFromScopes(CurrentUser.Gender, CurrentUser.Age, Val(txtScopeForearm.Text), Val(txtScopeAbdomen.Text), _
+                Val(txtScopeButtox.Text), Val(txtScopeThighs.Text), Val(txtScopeArmRested.Text)), MenuItem4.Text)
+        ElseIf Val(txtWeight.Text) > 0 Then
+            AddMethod(CalcFatFromWaist(CurrentUser.Gender, Val(txtWeight.Text), Val(txtScopeAbdomen.Text)), MenuItem4.Text)
+        End If
+    End Sub
+
+    Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
+        AddMethod(FromCaliper(CurrentUser.Gender, CurrentUser.Age, Me), MenuItem5.Text)
+    End Sub
+
+    ''' <summary>
+    ''' A method's body fat, when it gave one, becomes a row of lstvMethods, and the rows' average is
+    ''' shown for a double-click to take into the body fat.
+    ''' </summary>
+    Private Sub AddMethod(ByVal Fat As Double, ByVal Method As String)
+        If Not Fat > 0 Then Exit Sub
+        Dim Value As String = Trim(Str(Round(Fat, 1)))
+        Dim Sum As Double
+
+        lstvMethods.Items.Add(New ListViewItem(New String() {Value, Value, Method}))
+        For Each Item As ListViewItem In lstvMethods.Items
+            Sum += Val(Item.Text)
+        Next
+        txtMethodsAverage.Text = Trim(Str(Round(Sum / lstvMethods.Items.Count, 1)))
+        If lstvMethods.Items.Count = 1 Then ShowMethods(True)
+    End Sub
+
+    ''' <summary>
+    ''' "x": clears and hides the other measuring methods.
+    ''' </summary>
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        lstvMethods.Items.Clear()
+        txtMethodsAverage.Text = ""
+        ShowMethods(False)
+    End Sub
+
+    ''' <summary>
+    ''' grpMethods lies below the anthropometry's groups: shown, the anthropometry grows up into the
+    ''' comments by its height; hidden, back.
+    ''' </summary>
+    Private Sub ShowMethods(ByVal Visible As Boolean)
+        Dim Shift As Integer = IIf(Visible, grpMethods.Height, -grpMethods.Height)
+
+        grpMethods.Visible = Visible
+        txtComments.Height -= Shift
+        grpComments.Height -= Shift
+        Group2.Top -= Shift
+        Group2.Height += Shift
     End Sub
 
     ''' <summary>
@@ -433,17 +520,36 @@ Partial Public Class AddMeasurement
     End Sub
 
     ''' <summary>
-    ''' Keeps the week the activities builder returns as a new "Fitness" record: its days joined by
-    ''' "&lt;" in FoodMenu, as the builder exports them.
+    ''' "תפריט" and "פעילות" on the recommendations tab: a recommended menu or week of activities, for
+    ''' the recommended calories, kept without the anamnesis mark.
     ''' </summary>
-    Public Sub AddActivities(ByVal Frm As frmActivitiesBuild)
+    Private Sub btnFoodMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFoodMenu.Click
+        Dim Frm As New frmFoodBuild
+        Frm.CurrentUser = CurrentUser
+        Frm.txtRecommend.Text = txtNewFoodCal.Text
+        If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddFoodMenu(Frm)
+    End Sub
+
+    Private Sub btnFitness_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFitness.Click
+        Dim Frm As New frmActivitiesBuild
+        Frm.CurrentUser = CurrentUser
+        Frm.txtCalInt.Text = Format(TMP.CIntake * RatioRMR, "0")
+        Frm.txtRecommended.Text = txtNewActCal.Text
+        If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddActivities(Frm, "")
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the week the activities builder returns as a new "Fitness" record: its days joined by
+    ''' "&lt;" in FoodMenu, as the builder exports them; an anamnesis unless told otherwise.
+    ''' </summary>
+    Public Sub AddActivities(ByVal Frm As frmActivitiesBuild, Optional ByVal Recommendation As String = "(א)")
         With New clsMeasurement(DBConnectUser, DBConnectStat)
             .UserID = CurrentUser.UserID
             .AddDate = Now
             .Insert()
             .FoodMenu = Join(Frm.txtDays, "<")
             .Hidden = "Fitness"
-            .Recommendation = "(א)"
+            .Recommendation = Recommendation
         End With
     End Sub
 
@@ -488,7 +594,6 @@ Partial Public Class AddMeasurement
 
             Dim OptimalWeight As Double = .CalcOptimalWeight
             txtOptimalFat.Text = Format(.CalcOptimalFat, "0.0")
-            txtNewWeight.Text = Format(OptimalWeight, "0.0")
             ' Toward the optimal weight by CalK a day, as the main window's menu recommendation does.
             If Val(txtNewFoodCal.Text) = 0 Then
                 GapCal = .CIntake * RatioRMR
@@ -497,13 +602,60 @@ Partial Public Class AddMeasurement
                 txtNewFoodCal.Text = Format(GapCal, "0")
             End If
             If Val(txtNewActCal.Text) = 0 Then txtNewActCal.Text = Format(CalAct, "0")
-            ActivitiesCal = Val(txtNewActCal.Text)
-            GapTotal = Val(txtNewFoodCal.Text) - (RMR + ActivitiesCal)
-            txtNewTotalEnergy.Text = Format(GapTotal, "0")
-
-            txtOptimalTime.Text = Format(.CalcOptimalTime / RatioRMR, "0")
             txtChangeRate.Text = Format(CalK / 1101.3, "0.00") & " ק""ג בשבוע"
         End With
+        UpdateRecommended()
+    End Sub
+
+    ''' <summary>
+    ''' What follows the recommended fat, food and activity: the weight of that fat with the same lean
+    ''' mass, the weeks to it at CalK a day, and the recommended calorie balance.
+    ''' </summary>
+    Private Sub UpdateRecommended()
+        With TMP
+            Dim OptimalWeight As Double = .Weight * .LeanPercent / 100 / (1 - Val(txtOptimalFat.Text) / 100)
+            txtNewWeight.Text = Format(OptimalWeight, "0.0")
+            txtOptimalTime.Text = Format(1101.3 * Abs(OptimalWeight - .Weight) / CalK, "0")
+            ActivitiesCal = Val(txtNewActCal.Text)
+            GapTotal = Val(txtNewFoodCal.Text) - (.CalcBMRWithFat * RatioRMR + ActivitiesCal)
+            txtNewTotalEnergy.Text = Format(GapTotal, "0")
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' "+" and "-" move a recommended value by a step, the fat within FatMin to FatMax, the food not
+    ''' below FoodMin; "=>" takes the current value.
+    ''' </summary>
+    Private Sub btnFatPlus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFatPlus.Click, btnFatMinus.Click, btnFatCopy.Click
+        txtOptimalFat.Text = Format(Min(FatMax, Max(FatMin, Stepped(sender, txtOptimalFat, txtOldFat, 1))), "0.0")
+        UpdateRecommended()
+    End Sub
+
+    Private Sub btnFoodPlus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFoodPlus.Click, btnFoodMinus.Click, btnFoodCopy.Click
+        txtNewFoodCal.Text = Format(Max(FoodMin, Stepped(sender, txtNewFoodCal, txtOldFoodCal, 50)), "0")
+        UpdateRecommended()
+    End Sub
+
+    Private Sub btnActPlus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActPlus.Click, btnActMinus.Click, btnActCopy.Click
+        txtNewActCal.Text = Format(Max(0, Stepped(sender, txtNewActCal, txtOldActCal, 50)), "0")
+        UpdateRecommended()
+    End Sub
+
+    Private Function Stepped(ByVal Button As Button, ByVal Recommended As TextBox, ByVal Current As TextBox, ByVal [Step] As Double) As Double
+        Select Case Button.Text
+            Case "+" : Return Val(Recommended.Text) + [Step]
+            Case "-" : Return Val(Recommended.Text) - [Step]
+            Case Else : Return Val(Current.Text)
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' "המלצת המערכת": the recommended values the system works out, in place of the user's.
+    ''' </summary>
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        txtNewFoodCal.Text = ""
+        txtNewActCal.Text = ""
+        tbcMain_SelectedIndexChanged(sender, e)
     End Sub
 
     ''' <summary>

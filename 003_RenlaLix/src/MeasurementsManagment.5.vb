@@ -295,10 +295,10 @@ Partial Public Class MeasurementsManagment
 		Ad.CalAct = GetCalAct()
 		Ad.AddType = 0 'New measurement
 		
-		If Ad.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-			LoadMeasurements()
-			UpdateMeasurementList()
-		End If
+		' The menus and weeks the dialog keeps are listed even when the measurement is cancelled.
+		Ad.ShowDialog()
+		LoadMeasurements()
+		UpdateMeasurementList()
 		
 	End Sub
 	

@@ -744,7 +744,8 @@ Module mdlGlobal
 
         txts = Split(txt1, vbCrLf)
         For i = 0 To UBound(txts)
-            lst1.Items.Add(txts(i))
+            ' List2Text ends each item with a line end: what follows the last is no item.
+            If txts(i) <> "" Then lst1.Items.Add(txts(i))
         Next
     End Sub
 
