@@ -58,11 +58,7 @@ Public Class AddMeasurementTests
     <Fact>
     Public Sub MeasurementOpenedByDoubleClickIsUpdatedNotAdded()
         Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
-            Dim M As New clsMeasurement(Window.CurrentUser.DBConnect, Window.CurrentUser.DBConnectStat)
-            M.UserID = Window.CurrentUser.UserID
-            M.AddDate = #3/1/2024#
-            M.Height = 175 : M.Weight = 80 : M.BodyFat = 24
-            M.Insert()
+            FreshDatabases.Record(Window, "", #3/1/2024#)
             Window.Show()
             Dim List As ListView = Find(Of ListView)(Window, "lstvwMeasurements")
             List.Items(0).Selected = True
@@ -72,7 +68,7 @@ Public Class AddMeasurementTests
                                             Find(Of TextBox)(Edit, "txtWeight").Text = "78"
                                             Find(Of Button)(Edit, "btnSave").PerformClick()
                                         End Sub)
-            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(List, {EventArgs.Empty})
+            Dialogs.Raise(List, "DoubleClick")
 
             Assert.Equal("80", Shown)
             Assert.Equal(1, Window.CurrentUser.GetMeasurements().Count)
@@ -126,7 +122,7 @@ Public Class AddMeasurementTests
                                             Seen.Add(Find(Of ListBox)(View, "lstFoodAdditive").Items.Cast(Of String).SequenceEqual({"אומגה 3"}))
                                             View.Close()
                                         End Sub)
-            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Medical, {EventArgs.Empty})
+            Dialogs.Raise(Medical, "DoubleClick")
             Assert.Equal({True, True, True, True, True, True}, Seen)
         End Using
     End Sub
@@ -241,7 +237,7 @@ Public Class AddMeasurementTests
         Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
             Using Add As AddMeasurement = Dialog(Window, 2), Week As New frmActivitiesBuild
                 Week.txtDays(0) = "כללי;הליכה;30;100;0.05|"
-                Add.AddActivities(Week)
+                AddMeasurement.AddActivities(Window.CurrentUser, Week)
             End Using
             Window.Show()
 
@@ -267,7 +263,7 @@ Public Class AddMeasurementTests
                 ByCircumferences.PerformClick()
                 Dim Methods As ListView = Find(Of ListView)(Add, "lstvMethods")
                 Assert.Equal({"24.9", "20.1"}, Methods.Items.Cast(Of ListViewItem).Select(Function(Row) Row.SubItems(1).Text))
-                GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find(Of TextBox)(Add, "txtMethodsAverage"), {EventArgs.Empty})
+                Dialogs.Raise(Find(Of TextBox)(Add, "txtMethodsAverage"), "DoubleClick")
                 Assert.Equal("22.5", Find(Of TextBox)(Add, "txtBodyFat").Text)
                 ' "x" clears and hides them.
                 Find(Of Button)(Add, "Button7").PerformClick()

@@ -489,16 +489,16 @@ Partial Public Class AddMeasurement
         Frm.CurrentUser = CurrentUser
         Frm.mnuAnamnesis.Checked = True
         Frm.lstBoxMedical.Visible = False
-        If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddFoodMenu(Frm)
+        If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddFoodMenu(CurrentUser, Frm)
     End Sub
 
     ''' <summary>
     ''' Keeps the menu the food builder returns as a new "FoodMenu" record, marked "(א)" as an
     ''' anamnesis, the way the main window keeps an edited menu.
     ''' </summary>
-    Public Sub AddFoodMenu(ByVal Frm As frmFoodBuild)
+    Public Shared Sub AddFoodMenu(ByVal User As clsUser, ByVal Frm As frmFoodBuild)
         With New clsMeasurement(DBConnectUser, DBConnectStat)
-            .UserID = CurrentUser.UserID
+            .UserID = User.UserID
             .AddDate = Now
             .Insert()
             .FoodMenu = Frm.txtDays
@@ -516,7 +516,7 @@ Partial Public Class AddMeasurement
     Private Sub btnActLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActLog.Click
         Dim Frm As New frmActivitiesBuild
         Frm.CurrentUser = CurrentUser
-        If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddActivities(Frm)
+        If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddActivities(CurrentUser, Frm)
     End Sub
 
     ''' <summary>
@@ -527,7 +527,7 @@ Partial Public Class AddMeasurement
         Dim Frm As New frmFoodBuild
         Frm.CurrentUser = CurrentUser
         Frm.txtRecommend.Text = txtNewFoodCal.Text
-        If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddFoodMenu(Frm)
+        If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddFoodMenu(CurrentUser, Frm)
     End Sub
 
     Private Sub btnFitness_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFitness.Click
@@ -535,16 +535,16 @@ Partial Public Class AddMeasurement
         Frm.CurrentUser = CurrentUser
         Frm.txtCalInt.Text = Format(TMP.CIntake * RatioRMR, "0")
         Frm.txtRecommended.Text = txtNewActCal.Text
-        If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddActivities(Frm, "")
+        If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddActivities(CurrentUser, Frm, "")
     End Sub
 
     ''' <summary>
     ''' Keeps the week the activities builder returns as a new "Fitness" record: its days joined by
     ''' "&lt;" in FoodMenu, as the builder exports them; an anamnesis unless told otherwise.
     ''' </summary>
-    Public Sub AddActivities(ByVal Frm As frmActivitiesBuild, Optional ByVal Recommendation As String = "(א)")
+    Public Shared Sub AddActivities(ByVal User As clsUser, ByVal Frm As frmActivitiesBuild, Optional ByVal Recommendation As String = "(א)")
         With New clsMeasurement(DBConnectUser, DBConnectStat)
-            .UserID = CurrentUser.UserID
+            .UserID = User.UserID
             .AddDate = Now
             .Insert()
             .FoodMenu = Join(Frm.txtDays, "<")
@@ -669,7 +669,7 @@ Partial Public Class AddMeasurement
         End If
     End Sub
 
-    Private Sub txtHeight_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtHeight.TextChanged, txtWeight.TextChanged, txtBodyFat.TextChanged
+    Private Sub txtHeight_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtHeight.TextChanged, txtWeight.TextChanged, txtBodyFat.TextChanged, txtPulse.TextChanged, txtVitaminD.TextChanged
         NumberOnly(sender)
     End Sub
 
@@ -703,10 +703,6 @@ Partial Public Class AddMeasurement
         End If
 
         If OutOfRange Then Box.ForeColor = Color.Red Else Box.ForeColor = Color.Black
-    End Sub
-
-    Private Sub txtPulse_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPulse.TextChanged, txtVitaminD.TextChanged
-        NumberOnly(sender)
     End Sub
 
     ''' <summary>

@@ -43,6 +43,7 @@ Partial Public Class MeasurementsManagment
             List.Items.Clear()
         Next
         lblUsername.Text = CurrentUser.FirstName & " " & CurrentUser.LastName
+        Dim FoodValues() As Integer = {FoodValueIndex("סידן"), FoodValueIndex("ברזל"), 5, 10, 11, 0}
 
         For I As Integer = MeasurementCOL.Count - 1 To 0 Step -1
             Dim M As clsMeasurement = MeasurementCOL(I)
@@ -67,7 +68,7 @@ Partial Public Class MeasurementsManagment
                     lstvMedical.Items.Add(Item)
                 Case "FoodMenu"
                     StringToMeals(M.FoodMenu)
-                    For Each Value As Integer In New Integer() {FoodValueIndex("סידן"), FoodValueIndex("ברזל"), 5, 10, 11, 0}
+                    For Each Value As Integer In FoodValues
                         Item.SubItems.Add(If(Value < 0, "", FormatNumber(SumValueWeek(Value) / CountDays(), 0)))
                     Next
                     Item.SubItems.Add(M.Recommendation)
@@ -179,24 +180,24 @@ Partial Public Class MeasurementsManagment
     ''' activities are kept as the measurement dialog keeps its anamneses.
     ''' </summary>
     Private Sub mnuAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAdd.Click
-        Using Ad As New AddMeasurement
-            Ad.CurrentUser = CurrentUser
-            If lstvQuestionnaire.Visible Then
-                Dim F As New frmQuestionnaire(CurrentUser)
-                F.ShowDialog(Me)
-            ElseIf lstvFoodMenus.Visible Then
-                Dim Frm As New frmFoodBuild
-                Frm.CurrentUser = CurrentUser
-                If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then Ad.AddFoodMenu(Frm)
-            ElseIf lstvFitness.Visible Then
-                Dim Frm As New frmActivitiesBuild
-                Frm.CurrentUser = CurrentUser
-                If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then Ad.AddActivities(Frm)
-            Else
+        If lstvQuestionnaire.Visible Then
+            Dim F As New frmQuestionnaire(CurrentUser)
+            F.ShowDialog(Me)
+        ElseIf lstvFoodMenus.Visible Then
+            Dim Frm As New frmFoodBuild
+            Frm.CurrentUser = CurrentUser
+            If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddMeasurement.AddFoodMenu(CurrentUser, Frm)
+        ElseIf lstvFitness.Visible Then
+            Dim Frm As New frmActivitiesBuild
+            Frm.CurrentUser = CurrentUser
+            If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddMeasurement.AddActivities(CurrentUser, Frm)
+        Else
+            Using Ad As New AddMeasurement
+                Ad.CurrentUser = CurrentUser
                 Ad.AddType = If(lstvExercise.Visible, 3, 2)
                 Ad.ShowDialog(Me)
-            End If
-        End Using
+            End Using
+        End If
         LoadMeasurements()
         UpdateMeasurementList()
     End Sub
@@ -301,11 +302,7 @@ Partial Public Class MeasurementsManagment
     Private Function MenuToMeals(ByVal Measurement As clsMeasurement) As Boolean
         Dim Menu As String = Measurement.FoodMenu
         If Menu = "" AndAlso GetLastFood() IsNot Nothing Then Menu = GetLastFood.FoodMenu
-        For Day As Integer = 0 To 6
-            For Meal As Integer = 0 To 5
-                Meals(Day, Meal).RemoveAll()
-            Next
-        Next
+        ' Each box's FromString empties it first.
         StringToMeals(Menu)
         Return Menu <> ""
     End Function
