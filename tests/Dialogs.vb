@@ -82,7 +82,8 @@ Public Class Dialogs
     ''' Raises a control's event as the mouse does, also on a control the designer hides.
     ''' </summary>
     Public Shared Sub Raise(ByVal Target As Control, ByVal EventName As String, Optional ByVal e As EventArgs = Nothing)
-        GetType(Control).GetMethod("On" & EventName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {If(e, EventArgs.Empty)})
+        If e Is Nothing Then e = EventArgs.Empty
+        Target.GetType().GetMethod("On" & EventName, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(Target, {e})
     End Sub
 
 End Class

@@ -32,4 +32,16 @@ Public Class FreshDatabases
         Environment.CurrentDirectory = Before
     End Sub
 
+    ''' <summary>
+    ''' A record of the kind Hidden (175 cm, 80 kg, 24% fat), stored as the program stores it.
+    ''' </summary>
+    Public Shared Function Record(ByVal Window As RenlaLix.MeasurementsManagment, ByVal Hidden As String, ByVal AddDate As Date) As Dordania.Application.DB.Interface.clsMeasurement
+        Record = New Dordania.Application.DB.Interface.clsMeasurement(Window.CurrentUser.DBConnect, Window.CurrentUser.DBConnectStat)
+        Record.UserID = Window.CurrentUser.UserID
+        Record.AddDate = AddDate
+        Record.Height = 175 : Record.Weight = 80 : Record.BodyFat = 24
+        Record.Insert()
+        Record.Hidden = Hidden
+    End Function
+
 End Class

@@ -13,18 +13,6 @@ Imports RenlaLix.Tests.Dialogs
 <Collection("Current folder")>
 Public Class MainWindowTests
 
-    ''' <summary>
-    ''' A record of the kind Hidden, stored as the program stores it.
-    ''' </summary>
-    Private Shared Function Add(ByVal Window As MeasurementsManagment, ByVal Hidden As String, ByVal AddDate As Date) As clsMeasurement
-        Add = New clsMeasurement(Window.CurrentUser.DBConnect, Window.CurrentUser.DBConnectStat)
-        Add.UserID = Window.CurrentUser.UserID
-        Add.AddDate = AddDate
-        Add.Height = 175 : Add.Weight = 80 : Add.BodyFat = 24
-        Add.Insert()
-        Add.Hidden = Hidden
-    End Function
-
     Private Shared Function Message(ByVal Window As MeasurementsManagment, ByVal Key As String) As String
         Dim M As New clsSystemMessage(Window.CurrentUser.DBConnectStat)
         M.LoadByMessageKey(Key)
@@ -34,9 +22,9 @@ Public Class MainWindowTests
     <Fact>
     Public Sub ListsShowEachKindOfRecordAndASelectedMeasurementItsSummary()
         Using Db As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
-            Add(Window, "", #3/1/2024#).Summary = "ירידה במשקל"
-            Add(Window, "FoodMenu", #3/2/2024#)
-            Add(Window, "Questionnaire", #3/3/2024#).Recommendation = "שינה"
+            FreshDatabases.Record(Window, "", #3/1/2024#).Summary = "ירידה במשקל"
+            FreshDatabases.Record(Window, "FoodMenu", #3/2/2024#)
+            FreshDatabases.Record(Window, "Questionnaire", #3/3/2024#).Recommendation = "שינה"
             Window.Show()
 
             Assert.Equal(1, Part(Window, "lstvFoodMenus").Items.Count)
@@ -69,7 +57,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub DoubleClickOnAMeasurementOpensItForEditing()
         Using Db As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
-            Dim M As clsMeasurement = Add(Window, "", #3/1/2024#)
+            Dim M As clsMeasurement = FreshDatabases.Record(Window, "", #3/1/2024#)
             Window.Show()
             Part(Window, "lstvwMeasurements").Items(0).Selected = True
 
@@ -89,8 +77,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub RightClickDeletesTheSelectedMeasurementAfterTwoConfirmations()
         Using Db As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
-            Add(Window, "", #3/1/2024#)
-            Add(Window, "", #4/1/2024#)
+            FreshDatabases.Record(Window, "", #3/1/2024#)
+            FreshDatabases.Record(Window, "", #4/1/2024#)
             Window.Show()
             Part(Window, "lstvwMeasurements").Items(0).Selected = True
 
@@ -111,7 +99,7 @@ Public Class MainWindowTests
 
             Using User As New Dialogs(Answer(DialogResult.OK), Answer(DialogResult.OK), Answer(DialogResult.No), Answer(DialogResult.OK))
                 Raise(Part(Window, "btnDeleteMeasurement"), "Click")
-                Add(Window, "", #3/1/2024#)
+                FreshDatabases.Record(Window, "", #3/1/2024#)
                 Window.LoadMeasurements()
                 Window.UpdateMeasurementList()
                 Raise(Part(Window, "btnDeleteMeasurement"), "Click")
@@ -147,7 +135,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub QuestionnaireOpensByDoubleClickAndKeepsTheAnswers()
         Using Db As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
-            Dim Q As clsMeasurement = Add(Window, "Questionnaire", #3/3/2024#)
+            Dim Q As clsMeasurement = FreshDatabases.Record(Window, "Questionnaire", #3/3/2024#)
             Q.FoodMenu = "כמה שעות אתה ישן?\NEWLINE"
             Q.Recommendation = "שינה"
             Window.Show()

@@ -22,12 +22,7 @@ Public Class StartTests
             Using Window As MeasurementsManagment = mdlStart.MainWindow()
                 ' A measurement, then a newer medical record, stored as the program stores them.
                 For Each Hidden As String In {"", "Medical"}
-                    Dim M As New clsMeasurement(Window.CurrentUser.DBConnect, Window.CurrentUser.DBConnectStat)
-                    M.UserID = Window.CurrentUser.UserID
-                    M.AddDate = If(Hidden = "", #3/1/2024#, #4/1/2024#)
-                    M.Height = 175 : M.Weight = 80 : M.BodyFat = 24
-                    M.Insert()
-                    M.Hidden = Hidden
+                    Dim M As clsMeasurement = FreshDatabases.Record(Window, Hidden, If(Hidden = "", #3/1/2024#, #4/1/2024#))
                     If Hidden = "Medical" Then M.Pulse = 66
                 Next
                 Window.Show()
