@@ -228,16 +228,16 @@ Public Class AddMeasurementTests
         End Try
     End Sub
 
-    ''' <summary>
-    ''' The week the activities builder returns is kept as the record the main window lists under
-    ''' activities (the builders' own dialogs are the issue "The food menu builder"'s).
-    ''' </summary>
     <Fact>
     Public Sub ActivityAnamnesisIsKeptAsTheListedWeek()
         Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
-            Using Add As AddMeasurement = Dialog(Window, 2), Week As New frmActivitiesBuild
-                Week.txtDays(0) = "כללי;הליכה;30;100;0.05|"
-                AddMeasurement.AddActivities(Window.CurrentUser, Week)
+            Using Add As AddMeasurement = Dialog(Window, 2), User As New Answers()
+                User.Answer(Of frmActivitiesBuild)(Sub(F)
+                                                       F.txtDays(0) = "כללי;הליכה;30;100;0.05|"
+                                                       F.btnClose.PerformClick()
+                                                   End Sub)
+                Find(Of TabControl)(Add, "tbcMain").SelectedTab = Find(Of TabPage)(Add, "tbpPhysicalCondition")
+                Find(Of Button)(Add, "btnActLog").PerformClick()
             End Using
             Window.Show()
 

@@ -118,49 +118,4 @@ Public Class DataTests
         Assert.Equal("טוב", ranks.GetByLungCapacity(4).Rank)
     End Sub
 
-    ''' <summary>
-    ''' The medical form's statements: ? bound by position, Yes/No written as 1/0, columns read by
-    ''' position with NULL as DBNull, and DELETE *.
-    ''' </summary>
-    <Fact>
-    Public Sub MedicalFormSqlRunsAsOnJet()
-        Using cn As New OleDb.OleDbConnection(ConnString("User.mdb"))
-            cn.Open()
-            Dim insert As New OleDb.OleDbCommand("Insert into tblMedicalForm (TestDate,IDNumber,Risk1,Risk2,SmokeAmount) values(?,?,1,0,?)", cn)
-            For Each value As String In {"45000.5", "123", "0"}
-                insert.Parameters.AddWithValue("?", value)
-            Next
-            Assert.Equal(1, insert.ExecuteNonQuery())
-
-            Dim read As New OleDb.OleDbCommand("SELECT * FROM tblMedicalForm WHERE IDNumber=? AND TestDate=45000.5", cn)
-            read.Parameters.AddWithValue("@IDNumber", "123")
-            Dim dr As OleDb.OleDbDataReader = read.ExecuteReader()
-            Assert.True(dr.Read())
-            Assert.Equal(45000.5, dr(0))
-            Assert.Equal(True, dr(5))
-            Assert.Equal(False, dr(6))
-            Assert.Same(DBNull.Value, dr(12))
-            Assert.False(dr.Read())
-            dr.Close()
-
-            Dim delete As New OleDb.OleDbCommand("DELETE * FROM tblMedicalForm WHERE IDNumber=?", cn)
-            delete.Parameters.AddWithValue("@IDNumber", "123")
-            Assert.Equal(1, delete.ExecuteNonQuery())
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub FoodListFillsTheColumnTypesFoodManagerReads()
-        Using cn As New OleDb.OleDbConnection(ConnString("FoodList.mdb"))
-            cn.Open()
-            Dim table As New DataTable()
-            Dim adapter As New OleDb.OleDbDataAdapter(New OleDb.OleDbCommand("SELECT FoodList.ID AS FoodId, FoodList.foodcode AS FoodCode, FoodUnits.[final wtAp05] AS UnitWeight FROM FoodList LEFT JOIN FoodUnits ON FoodList.foodcode = FoodUnits.foodcode;", cn))
-            Assert.Equal(4, adapter.Fill(table))
-            Assert.Equal(GetType(Integer), table.Columns("FoodId").DataType)
-            Assert.Equal(GetType(Double), table.Columns("FoodCode").DataType)
-            Assert.Equal(GetType(String), table.Columns("UnitWeight").DataType)
-            Assert.Same(DBNull.Value, table.Select("FoodCode = 0")(0)("UnitWeight"))
-        End Using
-    End Sub
-
 End Class

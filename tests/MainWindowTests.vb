@@ -25,8 +25,13 @@ Public Class MainWindowTests
             FreshDatabases.Record(Window, "", #3/1/2024#).Summary = "ירידה במשקל"
             FreshDatabases.Record(Window, "FoodMenu", #3/2/2024#)
             FreshDatabases.Record(Window, "Questionnaire", #3/3/2024#).Recommendation = "שינה"
+            FreshDatabases.Record(Window, "Medical", #4/1/2024#).Pulse = 66
             Window.Show()
 
+            Assert.Equal("משתמש ביתי", Part(Window, "lblUsername").Text)
+            Assert.Equal("66", Part(Window, "lstvMedical").Items(0).SubItems(2).Text)
+            ' The last measurement is the newest plain one, not the newer medical record.
+            Assert.Equal(#3/1/2024#, Window.GetLastMeasurement().AddDate)
             Assert.Equal(1, Part(Window, "lstvFoodMenus").Items.Count)
             Assert.Equal("שינה", Part(Window, "lstvQuestionnaire").Items(0).SubItems(1).Text)
             Part(Window, "lstvwMeasurements").Items(0).Selected = True

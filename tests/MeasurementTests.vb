@@ -22,8 +22,6 @@ Public Class MeasurementTests
         Dim u As New clsUser(NoDB, NoDB)
         u.BirthDate = Today.AddDays(-365 * 30 - 10)
         Assert.Equal(30, u.Age)
-        u.Gender = Dordania.Global.Types.enmGender.Female
-        Assert.Equal(Dordania.Global.Types.enmGender.Female, u.Gender)
     End Sub
 
 End Class

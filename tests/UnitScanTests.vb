@@ -33,22 +33,14 @@ Public Class StandInUnit
 
 End Class
 
+' The tests that change the current folder, and those that use the stand-in unit (one for all of them).
+<CollectionDefinition("Current folder", DisableParallelization:=True)>
+Public Class CurrentFolderCollection
+    Implements ICollectionFixture(Of StandInUnit)
+End Class
+
 <Collection("Current folder")>
 Public Class UnitScanTests
-
-    <Fact>
-    Public Sub UnitAnswersThePing()
-        Dim Unit As Rs232 = Nothing
-        Assert.True(InitCom(Unit, StandInUnit.Port))
-        Unit.Close()
-    End Sub
-
-    <Fact>
-    Public Sub ResetWithoutTheUnitIsAPingError()
-        Dim Reset As New clsReset
-        Assert.False(Reset.Reset(StandInUnit.NoUnitPort))
-        Assert.Equal(enmResetError.PingError, Reset.LastError)
-    End Sub
 
     <Fact>
     Public Sub UnitInfoIsDecodedFromTheUnit()

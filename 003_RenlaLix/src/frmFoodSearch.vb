@@ -81,7 +81,7 @@ Public Class frmFoodSearch
         cn.Open()
         dr = cmd.ExecuteReader()
         dr.Read()
-        Item = "(" & Unit.UnitName.Trim() & ") " & dr("FoodName") & "<1<<"
+        Item = "(" & Unit.UnitName & ") " & dr("FoodName") & "<1<<"
         For Each Column As String In ValueColumns
             Dim Value As Double = 0
             If Column <> "" AndAlso Not IsDBNull(dr(Column)) Then Value = dr(Column) * Unit.UnitWt

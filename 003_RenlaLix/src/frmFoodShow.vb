@@ -31,7 +31,7 @@ Public Class frmFoodShow
                         With Box.FoodLines(Line)
                             Dim Item As New ListViewItem(DayNames(Day))
                             Item.SubItems.Add(GetLabelName(User, Meal, MealNames(Meal)))
-                            Item.SubItems.Add(MealNameFormat(Trim(.Name).Replace(vbLf, ""), False))
+                            Item.SubItems.Add(MealNameFormat(Trim(.Name), False))
                             Item.SubItems.Add(.Amount)
                             Item.SubItems.Add(FormatNumber(Val(.MoreValues(0)) * .Amount, 0))
                             lstvMenu.Items.Add(Item)
