@@ -55,13 +55,17 @@ Public Class AddMeasurementTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The older of two measurements, edited: only the latest brings the user (75 kg) up to date.
+    ''' </summary>
     <Fact>
     Public Sub MeasurementOpenedByDoubleClickIsUpdatedNotAdded()
         Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow()
             FreshDatabases.Record(Window, "", #3/1/2024#)
+            FreshDatabases.Record(Window, "", #4/1/2024#)
             Window.Show()
             Dim List As ListView = Find(Of ListView)(Window, "lstvwMeasurements")
-            List.Items(0).Selected = True
+            List.Items(1).Selected = True
             Dim Shown As String = Nothing
             WhenShown("AddMeasurement", Sub(Edit)
                                             Shown = Find(Of TextBox)(Edit, "txtWeight").Text
@@ -71,9 +75,11 @@ Public Class AddMeasurementTests
             Dialogs.Raise(List, "DoubleClick")
 
             Assert.Equal("80", Shown)
-            Assert.Equal(1, Window.CurrentUser.GetMeasurements().Count)
-            Assert.Equal("78.0", List.Items(0).SubItems(8).Text)
-            Assert.Equal(#3/1/2024#, Window.GetLastMeasurement().AddDate)
+            Assert.Equal(2, Window.CurrentUser.GetMeasurements().Count)
+            Assert.Equal("78.0", List.Items(1).SubItems(8).Text)
+            Dim User As New clsUser(Window.CurrentUser.DBConnect, Window.CurrentUser.DBConnectStat)
+            User.LoadFirst()
+            Assert.Equal(75.0!, User.Weight)
         End Using
     End Sub
 
@@ -198,6 +204,7 @@ Public Class AddMeasurementTests
     ''' The reset pings COM1 first: with no unit there, its message; with the stand-in unit, a reset and
     ''' the one scan of the man's normal type give 004's value for 80 kg and 175 cm: 20 + 10 log10(3)
     ''' - 5 log10(2) + 8 (80 * 2.2046 / 100 - 1.5) - 20 (175 / 2.54 / 100 - 0.66) + 0.5 = 25.296.
+    ''' The unit gone after that reset, the reading fails with the same message.
     ''' </summary>
     <Fact>
     Public Sub BodyFatIsReadFromTheUnitAndWithoutItThePingErrorShows()
@@ -221,6 +228,15 @@ Public Class AddMeasurementTests
                     Environment.SetEnvironmentVariable("COM1", Environment.GetEnvironmentVariable("COM" & StandInUnit.Port))
                     Find(Of Button)(Add, "btnReadBodyFat").PerformClick()
                     Assert.Equal("25.3", BodyFat.Text)
+
+                    Environment.SetEnvironmentVariable("COM1", Environment.GetEnvironmentVariable("COM" & StandInUnit.NoUnitPort))
+                    Message = Nothing
+                    WhenShown("MessageBoxForm", Sub(Box)
+                                                    Message = Box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Box)
+                                                    Box.Close()
+                                                End Sub)
+                    Find(Of Button)(Add, "btnReadBodyFat").PerformClick()
+                    Assert.Equal("אין תקשורת עם היחידה. יש לבדוק את החיבור", Message)
                 End Using
             End Using
         Finally

@@ -300,7 +300,12 @@ Partial Public Class AddMeasurement
                 .Comments = txtComments.Text
                 .Recommendation = txtRecommendation.Text
                 .Summary = txtSummary.Text
-                CurrentUser.UpdateByMeasurement(M)
+                ' Only the latest measurement brings the user up to date.
+                Dim Latest As Boolean = True
+                For Each Other As clsMeasurement In CurrentUser.GetMeasurements()
+                    If Other.Hidden = "" And Other.AddDate > .AddDate Then Latest = False
+                Next
+                If Latest Then CurrentUser.UpdateByMeasurement(M)
                 CurrentUser.Update()
             Else
                 SaveMedical(M)
@@ -490,6 +495,7 @@ Partial Public Class AddMeasurement
         Frm.mnuAnamnesis.Checked = True
         Frm.lstBoxMedical.Visible = False
         If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddFoodMenu(CurrentUser, Frm)
+        Frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -517,6 +523,7 @@ Partial Public Class AddMeasurement
         Dim Frm As New frmActivitiesBuild
         Frm.CurrentUser = CurrentUser
         If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddActivities(CurrentUser, Frm)
+        Frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -528,6 +535,7 @@ Partial Public Class AddMeasurement
         Frm.CurrentUser = CurrentUser
         Frm.txtRecommend.Text = txtNewFoodCal.Text
         If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddFoodMenu(CurrentUser, Frm)
+        Frm.Dispose()
     End Sub
 
     Private Sub btnFitness_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFitness.Click
@@ -536,6 +544,7 @@ Partial Public Class AddMeasurement
         Frm.txtCalInt.Text = Format(TMP.CIntake * RatioRMR, "0")
         Frm.txtRecommended.Text = txtNewActCal.Text
         If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddActivities(CurrentUser, Frm, "")
+        Frm.Dispose()
     End Sub
 
     ''' <summary>

@@ -297,6 +297,7 @@ Partial Public Class MeasurementsManagment
 		
 		' The menus and weeks the dialog keeps are listed even when the measurement is cancelled.
 		Ad.ShowDialog()
+		Ad.Dispose()
 		LoadMeasurements()
 		UpdateMeasurementList()
 		
@@ -475,6 +476,7 @@ Partial Public Class MeasurementsManagment
 		
 		Dim F As New frmQuestionnaire(CurrentUser, GetSelected(lstvQuestionnaire))
 		F.ShowDialog(Me)
+		F.Dispose()
 		LoadMeasurements()
 		UpdateMeasurementList()
 	End Sub

@@ -183,18 +183,22 @@ Partial Public Class MeasurementsManagment
         If lstvQuestionnaire.Visible Then
             Dim F As New frmQuestionnaire(CurrentUser)
             F.ShowDialog(Me)
+            F.Dispose()
         ElseIf lstvFoodMenus.Visible Then
             Dim Frm As New frmFoodBuild
             Frm.CurrentUser = CurrentUser
             If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddMeasurement.AddFoodMenu(CurrentUser, Frm)
+            Frm.Dispose()
         ElseIf lstvFitness.Visible Then
             Dim Frm As New frmActivitiesBuild
             Frm.CurrentUser = CurrentUser
             If Frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then AddMeasurement.AddActivities(CurrentUser, Frm)
+            Frm.Dispose()
         Else
             Using Ad As New AddMeasurement
                 Ad.CurrentUser = CurrentUser
                 Ad.AddType = If(lstvExercise.Visible, 3, 2)
+                Ad.StartPosition = FormStartPosition.CenterScreen
                 Ad.ShowDialog(Me)
             End Using
         End If

@@ -370,9 +370,10 @@ Partial Public Class frmFoodBuild
     Private Sub cmbFavorites_DropDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFavorites.DropDown
         ' Changing DropDownStyle and back recreates the combo's window, which closes its own list
         ' so lstvFiles can be shown in its place. DoEvents lets the change be processed before the
-        ' style is restored.
+        ' style is restored. Mono raises DropDown inside the mouse-down and takes the mouse after it:
+        ' DoEvents there would handle the mouse-up first, and the combo would keep the mouse.
         cmbFavorites.DropDownStyle = ComboBoxStyle.Simple
-        Application.DoEvents()
+        If Environment.OSVersion.Platform <> PlatformID.Unix Then Application.DoEvents()
         cmbFavorites.DropDownStyle = ComboBoxStyle.DropDownList
         ' In a single-line If, everything after Else up to the end of the line belongs to Else.
         ' All three calls therefore run only when the list was hidden.

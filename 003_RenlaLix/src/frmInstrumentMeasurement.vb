@@ -108,7 +108,8 @@ Public Class frmInstrumentMeasurement
 
     ''' <summary>
     ''' Without a zero, this resets first and calls itself once more. That call happens only when
-    ''' WasZero is True, so it cannot recurse again. False means the reset produced no zero.
+    ''' WasZero is True, so it cannot recurse again. False means the reset produced no zero or the
+    ''' reading failed or was cancelled.
     ''' </summary>
     Public Function InstrumentRead(ByVal Measurement As clsMeasurement) As Boolean
 
@@ -131,7 +132,7 @@ Public Class frmInstrumentMeasurement
             MessageScan = New frmMessageScan
 
             ' Take a measurement
-            Reading.Read(GetCOMPort)
+            Dim Read As Boolean = Reading.Read(GetCOMPort)
 
             ' Clean up
             MessageScan.Hide()
@@ -139,7 +140,9 @@ Public Class frmInstrumentMeasurement
 
             subjectData = Reading.subjectData
 
-            Return True
+            ' A reading that failed, not one the user cancelled, ends as a reset without the unit.
+            If Not Read And Reading.[Continue] Then MsgBox(GetSystemMessage("UnitScan.Reset.PingError"), MsgBoxStyle.Critical)
+            Return Read
 
         Else
 
