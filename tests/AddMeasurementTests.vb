@@ -29,6 +29,20 @@ Public Class AddMeasurementTests
         Timer.Start()
     End Sub
 
+    ''' <summary>
+    ''' The next message box: its text is noted in Seen, and it is closed after being read ReadFor ms.
+    ''' </summary>
+    Private Shared Sub WhenMessage(ByVal Seen As List(Of String), Optional ByVal ReadFor As Integer = 0)
+        WhenShown("MessageBoxForm", Sub(Box)
+                                        Seen.Add(Box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Box))
+                                        Dim Read As Stopwatch = Stopwatch.StartNew()
+                                        Do While Read.ElapsedMilliseconds < ReadFor
+                                            Application.DoEvents()
+                                        Loop
+                                        Box.Close()
+                                    End Sub)
+    End Sub
+
     Private Shared Function Dialog(ByVal Window As MeasurementsManagment, ByVal AddType As Integer, Optional ByVal Locked As Boolean = False) As AddMeasurement
         Dialog = New AddMeasurement With {.CurrentUser = Window.CurrentUser, .AddType = AddType, .Locked = Locked}
         Dialog.Show()
@@ -215,14 +229,10 @@ Public Class AddMeasurementTests
                     Dim BodyFat As TextBox = Find(Of TextBox)(Add, "txtBodyFat")
                     Find(Of TextBox)(Add, "txtWeight").Text = "80"
 
+                    Dim Messages As New List(Of String)
                     Environment.SetEnvironmentVariable("COM1", Environment.GetEnvironmentVariable("COM" & StandInUnit.NoUnitPort))
-                    Dim Message As String = Nothing
-                    WhenShown("MessageBoxForm", Sub(Box)
-                                                    Message = Box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Box)
-                                                    Box.Close()
-                                                End Sub)
+                    WhenMessage(Messages)
                     Find(Of Button)(Add, "btnReadBodyFat").PerformClick()
-                    Assert.Equal("אין תקשורת עם היחידה. יש לבדוק את החיבור", Message)
                     Assert.Equal("", BodyFat.Text)
 
                     Environment.SetEnvironmentVariable("COM1", Environment.GetEnvironmentVariable("COM" & StandInUnit.Port))
@@ -230,13 +240,9 @@ Public Class AddMeasurementTests
                     Assert.Equal("25.3", BodyFat.Text)
 
                     Environment.SetEnvironmentVariable("COM1", Environment.GetEnvironmentVariable("COM" & StandInUnit.NoUnitPort))
-                    Message = Nothing
-                    WhenShown("MessageBoxForm", Sub(Box)
-                                                    Message = Box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Box)
-                                                    Box.Close()
-                                                End Sub)
+                    WhenMessage(Messages)
                     Find(Of Button)(Add, "btnReadBodyFat").PerformClick()
-                    Assert.Equal("אין תקשורת עם היחידה. יש לבדוק את החיבור", Message)
+                    Assert.Equal({"אין תקשורת עם היחידה. יש לבדוק את החיבור", "אין תקשורת עם היחידה. יש לבדוק את החיבור"}, Messages)
                 End Using
             End Using
         Finally
@@ -260,6 +266,91 @@ Public Class AddMeasurementTests
             Assert.Single(Find(Of ListView)(Window, "lstvFitness").Items)
             Assert.Equal("כללי;הליכה;30;100;0.05|<<<<<<<", Window.GetLastFitness().FoodMenu)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' The stand-in devices' fat for what they were sent: 1.2 BMI + 0.23 age - 10.8 (a man) - 5.4.
+    ''' </summary>
+    Private Shared Function StandInFat(ByVal Age As Integer, ByVal Weight As Double) As String
+        Return Trim(Str(Math.Round(1.2 * Weight / 1.75 ^ 2 + 0.23 * Age - 10.8 - 5.4, 1)))
+    End Function
+
+    Private Shared Function Methods(ByVal Add As AddMeasurement) As String()
+        Return Find(Of ListView)(Add, "lstvMethods").Items.Cast(Of ListViewItem).Select(Function(Row) Row.SubItems(2).Text & " " & Row.SubItems(1).Text).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' The 6100 on the program's COM port is sent the seeded man's sex and birth date and the height
+    ''' and weight in the dialog.
+    ''' </summary>
+    <Fact>
+    Public Sub The6100MethodGivesTheUnitsFat()
+        Dim Before As String = Environment.GetEnvironmentVariable("COM1")
+        Environment.SetEnvironmentVariable("COM1", Environment.GetEnvironmentVariable("COM" & StandInUnit.Port6100))
+        Try
+            Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow(), Add As AddMeasurement = Dialog(Window, 0)
+                Find(Of TextBox)(Add, "txtWeight").Text = "80"
+                Find(Of Button)(Add, "btnReadBodyFat").ContextMenu.MenuItems(0).PerformClick()
+                Dim Age As Integer = Today.Year - 1985 - If(Today < New Date(Today.Year, 6, 15), 1, 0)
+                Assert.Equal({"6100 " & StandInFat(Age, 80)}, Methods(Add))
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("COM1", Before)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The Multi-Nurse on its default ports: the scale's weight is taken, then the cuff's fat for the
+    ''' seeded man's age and the dialog's height.
+    ''' </summary>
+    <Fact>
+    Public Sub TheMultiNurseMethodGivesTheCuffsFatAndTheScalesWeight()
+        Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow(), Add As AddMeasurement = Dialog(Window, 0)
+            WhenShown("MultiNurseMsr", Sub(Nurse)
+                                           Dim Button1 As Button = Find(Of Button)(Nurse, "Button1")
+                                           Dialogs.Raise(Nurse, "Activated")
+                                           For Each Caption As String In {"המשך", "בחר משקל זה", "מדידה"}
+                                               Dim Waited As Stopwatch = Stopwatch.StartNew()
+                                               Do Until Button1.Text = Caption And Button1.Enabled Or Waited.ElapsedMilliseconds > 20000
+                                                   Application.DoEvents()
+                                               Loop
+                                               Button1.PerformClick()
+                                           Next
+                                           Find(Of Button)(Nurse, "btnMeasure").PerformClick()
+                                       End Sub)
+            Find(Of Button)(Add, "btnReadBodyFat").ContextMenu.MenuItems(5).PerformClick()
+            Assert.Equal({"Multi-Nurse " & StandInFat(Window.CurrentUser.Age, 78.5)}, Methods(Add))
+            Assert.Equal("78.5", Find(Of TextBox)(Add, "txtWeight").Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' With no device answering, each screen shows its own port message and adds no method.
+    ''' </summary>
+    <Fact>
+    Public Sub WithoutTheDevicesTheirScreensShowTheirPortMessage()
+        Dim Before() As String = {Environment.GetEnvironmentVariable("COM1"), Environment.GetEnvironmentVariable("COM0")}
+        Environment.SetEnvironmentVariable("COM1", Environment.GetEnvironmentVariable("COM" & StandInUnit.NoUnitPort))
+        Environment.SetEnvironmentVariable("COM0", Environment.GetEnvironmentVariable("COM" & StandInUnit.NoUnitPort))
+        Try
+            Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow(), Add As AddMeasurement = Dialog(Window, 0)
+                Dim Shown As New List(Of String)
+                ' Read for 3 s, past the 6100's wait for its READY.
+                WhenMessage(Shown, 3000)
+                Find(Of Button)(Add, "btnReadBodyFat").ContextMenu.MenuItems(0).PerformClick()
+                WhenShown("MultiNurseMsr", Sub(Nurse)
+                                               Dialogs.Raise(Nurse, "Activated")
+                                               Shown.Add(Find(Of Label)(Nurse, "Label1").Text)
+                                               Nurse.Close()
+                                           End Sub)
+                Find(Of Button)(Add, "btnReadBodyFat").ContextMenu.MenuItems(5).PerformClick()
+                Assert.Equal({"חלה שגיאה במהלך ניסיון גישה אל הפורט", "שגיאה בהגדרת מאזני משקל"}, Shown)
+                Assert.Empty(Methods(Add))
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("COM1", Before(0))
+            Environment.SetEnvironmentVariable("COM0", Before(1))
+        End Try
     End Sub
 
     ''' <summary>

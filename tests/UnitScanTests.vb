@@ -4,31 +4,43 @@ Imports Dordania.Global.Types
 Imports Xunit
 
 ''' <summary>
-''' Starts the stand-in unit (stubs/BodyFatUnit) on a pseudo-terminal through socat and points COM port
-''' 9 at it; a port 8 that names no device stands for a port without the unit.
+''' Starts the stand-in units (stubs/BodyFatUnit) on pseudo-terminals through socat: the body-fat unit on
+''' COM port 9, the 6100 on port 7 and the Multi-Nurse on its default port 0; a port 8 that names no
+''' device stands for a port without a unit.
 ''' </summary>
 Public Class StandInUnit
     Implements IDisposable
 
     Public Const Port As Integer = 9
     Public Const NoUnitPort As Integer = 8
-    Private ReadOnly Socat As Process
+    Public Const Port6100 As Integer = 7
+    Private ReadOnly Socats As New List(Of Process)
     Private ReadOnly Link As String = Path.Combine(Path.GetTempPath(), "renlalix-unit-" & Process.GetCurrentProcess().Id)
 
     Public Sub New()
-        Dim Unit As String = Path.Combine(Path.GetDirectoryName(New Uri(GetType(StandInUnit).Assembly.CodeBase).LocalPath), "BodyFatUnit.exe")
-        Socat = Process.Start(New ProcessStartInfo("socat", String.Format("PTY,link={0},raw,echo=0 ""EXEC:mono {1}""", Link, Unit)) With {.UseShellExecute = False})
-        Dim Waited As Stopwatch = Stopwatch.StartNew()
-        Do Until File.Exists(Link) OrElse Waited.ElapsedMilliseconds > 10000
-            Threading.Thread.Sleep(50)
-        Loop
-        Environment.SetEnvironmentVariable("COM" & Port, Link)
+        Start("", Port)
+        Start("6100", Port6100)
+        Start("MultiNurse", 0)
         Environment.SetEnvironmentVariable("COM" & NoUnitPort, Link & "-none")
     End Sub
 
+    Private Sub Start(ByVal Mode As String, ByVal OnPort As Integer)
+        Dim Unit As String = Path.Combine(Path.GetDirectoryName(New Uri(GetType(StandInUnit).Assembly.CodeBase).LocalPath), "BodyFatUnit.exe")
+        Socats.Add(Process.Start(New ProcessStartInfo("socat", String.Format("PTY,link={0},raw,echo=0 ""EXEC:mono {1} {2}""", Link & Mode, Unit, Mode)) With {.UseShellExecute = False}))
+        Dim Waited As Stopwatch = Stopwatch.StartNew()
+        Do Until File.Exists(Link & Mode) OrElse Waited.ElapsedMilliseconds > 10000
+            Threading.Thread.Sleep(50)
+        Loop
+        Environment.SetEnvironmentVariable("COM" & OnPort, Link & Mode)
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
-        Socat.Kill()
-        File.Delete(Link)
+        For Each Socat As Process In Socats
+            Socat.Kill()
+        Next
+        For Each Mode As String In {"", "6100", "MultiNurse"}
+            File.Delete(Link & Mode)
+        Next
     End Sub
 
 End Class

@@ -423,7 +423,8 @@ Partial Public Class AddMeasurement
 
     ''' <summary>
     ''' The other measuring methods, on the right-click menu of btnReadBodyFat and of "x": the unit
-    ''' (1100 or RenlaLix), the circumferences, the caliper. Each adds a row to grpMethods.
+    ''' (1100 or RenlaLix), the circumferences, the caliper, the 6100 and the Multi-Nurse. Each adds a
+    ''' row to grpMethods.
     ''' </summary>
     Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click, MenuItem3.Click
         AddMethod(ReadUnit(), CType(sender, MenuItem).Text)
@@ -440,6 +441,33 @@ Partial Public Class AddMeasurement
         ElseIf Val(txtWeight.Text) > 0 Then
             AddMethod(CalcFatFromWaist(CurrentUser.Gender, Val(txtWeight.Text), Val(txtScopeAbdomen.Text)), MenuItem4.Text)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The 6100 unit on the program's COM port, for the user's gender and birth date and the height
+    ''' and weight in the dialog.
+    ''' </summary>
+    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
+        AddMethod(Show6100(CurrentUser.Gender, txtHeight.Text, txtWeight.Text, CurrentUser.BirthDate), MenuItem1.Text)
+    End Sub
+
+    ''' <summary>
+    ''' The Multi-Nurse scale and cuff, for the height in the dialog and the user's age, gender and
+    ''' measurement type (an athletic one takes the athletes' fat); the weight it took goes to the
+    ''' weight field.
+    ''' </summary>
+    Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
+        Using Nurse As New MultiNurseMsr
+            Dim Type As enmMeasurementType = If(AddType = 1, Measurement.MeasurementType, CurrentUser.MeasurementType)
+            Nurse.xHeight = Val(txtHeight.Text)
+            Nurse.xAge = CurrentUser.Age
+            Nurse.xGender = CurrentUser.Gender
+            Nurse.xAthlet = (Type = enmMeasurementType.Athletic_1 Or Type = enmMeasurementType.Athletic_3)
+            If Nurse.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                AddMethod(Nurse.xFat, MenuItem6.Text)
+                txtWeight.Text = Nurse.xWeight
+            End If
+        End Using
     End Sub
 
     Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click

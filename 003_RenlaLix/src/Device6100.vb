@@ -185,18 +185,24 @@ Public Class Device6100
     ''' released.
     ''' </summary>
     Private Sub Device_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        ' Stopping the timer keeps a tick from writing to the closed port.
+        Timer1.Enabled = False
         ClosePort() 'closes the port on device close.
     End Sub
-    Private Sub Device_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load 'does this at device load.
+    ''' <summary>
+    ''' On Shown: under Mono a message box shown in Load keeps the dialog from closing. Closed before
+    ''' its message, the dialog's timer has stopped and sends nothing to the port meanwhile.
+    ''' </summary>
+    Private Sub Device_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown 'does this at device load.
         SetStatus("ניסיון חיבור")
         If TestPort(UsePort, 9600, 8, Rs232.DataStopBit.StopBit_1, Rs232.DataParity.Parity_None) = False Then 'runs a portest to see if the port is ok.
-            MsgBox("חלה שגיאה במהלך ניסיון גישה אל הפורט") 'shows an error message.
             Me.Close() 'closes the device.
+            MsgBox("חלה שגיאה במהלך ניסיון גישה אל הפורט") 'shows an error message.
             Exit Sub
         End If
         If OpenPort() = False Then 'if can't open the port throw a message.
-            MsgBox("חלה שגיאה במהלך ניסיון גישה אל הפורט")
             Me.Close()
+            MsgBox("חלה שגיאה במהלך ניסיון גישה אל הפורט")
             Exit Sub
         End If
         SetStatus("ממתין לתגובה")

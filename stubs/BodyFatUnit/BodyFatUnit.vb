@@ -7,6 +7,7 @@
 ' and a space; "B" scan, answered "d" when done; "c" cancels the scan; "T" three lines, the second with
 ' the scan's two raw counts. The first scan after "r" (a reset) is of the wand's reference; later ones
 ' are of the subject, which sends back less light.
+' Run with the argument 6100 or MultiNurse, it stands in for that device instead (OtherUnits.vb).
 Imports System.IO
 Imports System.Threading
 
@@ -32,13 +33,15 @@ Module BodyFatUnit
     Private OnReference As Boolean
     Private Scan As Integer
 
-    Sub Main()
+    Sub Main(ByVal Args() As String)
         Dim Input As Stream = Console.OpenStandardInput()
         Dim Entry As String = ""
         Dim Stage As Integer ' 0 commands, 1 address, 2 count
         Dim Address As Integer
         Dim Ch As Integer
         Output = Console.OpenStandardOutput()
+        If Args.Length > 0 AndAlso Args(0) = "6100" Then Unit6100(Input) : Return
+        If Args.Length > 0 AndAlso Args(0) = "MultiNurse" Then MultiNurse(Input) : Return
         FillInfo(&H100)
         Do
             Ch = Input.ReadByte()
@@ -105,7 +108,7 @@ Module BodyFatUnit
         Next
     End Sub
 
-    Private Sub Send(ByVal Text As String)
+    Friend Sub Send(ByVal Text As String)
         Dim Data() As Byte = System.Text.Encoding.ASCII.GetBytes(Text)
         SyncLock Memory
             Output.Write(Data, 0, Data.Length)

@@ -1,7 +1,7 @@
 ' Stand-in for the outside serial-port class Rs232, which 004's mdlGlobal and 003's Device6100 and
 ' MultiNurseMsr use unqualified. A replacement over System.IO.Ports with the members those callers use.
 ' Port n opens the device that the environment variable COM<n> names (e.g. COM1=/tmp/renlalix-unit),
-' else /dev/ttyS<n-1> (COM<n> on Windows). Mono cannot open a pseudo-terminal as a SerialPort (it fails
+' else /dev/ttyS<n-1> (COM<n> on Windows); port 0 names a device only through COM0. Mono cannot open a pseudo-terminal as a SerialPort (it fails
 ' setting DTR there), so a pseudo-terminal is read and written as a plain file instead.
 Imports System.Collections.Generic
 Imports System.IO
@@ -43,7 +43,6 @@ Public Class Rs232
     End Function
 
     Public Shared Function IsPortAvailable(ByVal Port As Integer) As Boolean
-        If Port <= 0 Then Return False
         Dim Path As String = DevicePath(Port)
         Return File.Exists(Path) OrElse Array.IndexOf(SerialPort.GetPortNames(), Path) >= 0
     End Function
