@@ -15,6 +15,7 @@ Public Class StandInUnit
     Public Const NoUnitPort As Integer = 8
     Public Const Port6100 As Integer = 7
     Private ReadOnly Socats As New List(Of Process)
+    Private ReadOnly Links As New List(Of String)
     Private ReadOnly Link As String = Path.Combine(Path.GetTempPath(), "renlalix-unit-" & Process.GetCurrentProcess().Id)
 
     Public Sub New()
@@ -32,14 +33,15 @@ Public Class StandInUnit
             Threading.Thread.Sleep(50)
         Loop
         Environment.SetEnvironmentVariable("COM" & OnPort, Link & Mode)
+        Links.Add(Link & Mode)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each Socat As Process In Socats
             Socat.Kill()
         Next
-        For Each Mode As String In {"", "6100", "MultiNurse"}
-            File.Delete(Link & Mode)
+        For Each Made As String In Links
+            File.Delete(Made)
         Next
     End Sub
 
