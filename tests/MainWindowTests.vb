@@ -261,4 +261,21 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The program from its start: message boxes from the main window, then "יציאה" ends it with status 0.
+    ''' </summary>
+    <Fact>
+    Public Sub ExitAfterMessageBoxesEndsWithStatusZero()
+        If RanInProgramFolder(GetType(MainWindowTests), NameOf(ExitAfterMessageBoxesEndsWithStatusZero)) Then Return
+        Using Db As New FreshDatabases(), User As New Dialogs(Answer(DialogResult.OK), Answer(DialogResult.OK)), Started As New Timer With {.Enabled = True}
+            AddHandler Started.Tick, Sub()
+                                         Started.Stop()
+                                         Raise(Part(Application.OpenForms(0), "btnDeleteMeasurement"), "Click")
+                                         Raise(Part(Application.OpenForms(0), "btnDeleteMeasurement"), "Click")
+                                         Part(Application.OpenForms(0), "mnuExit").PerformClick()
+                                     End Sub
+            mdlStart.Main()
+        End Using
+    End Sub
+
 End Class

@@ -6,7 +6,20 @@ Imports Dordania.Application.DB.Interface
 Public Module mdlStart
     <STAThread()>
     Sub Main()
+        AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf DisposeOwnedForms
         Application.Run(MainWindow())
+    End Sub
+
+    ''' <summary>
+    ''' Before End's exit, disposes the forms that open forms own, the closed message boxes too: under Mono
+    ''' their finalizers would otherwise lay out their owner with its fonts already finalized.
+    ''' </summary>
+    Private Sub DisposeOwnedForms(ByVal sender As Object, ByVal e As EventArgs)
+        For i As Integer = Application.OpenForms.Count - 1 To 0 Step -1
+            For Each Owned As Form In Application.OpenForms(i).OwnedForms
+                Owned.Dispose()
+            Next
+        Next
     End Sub
 
     ''' <summary>
