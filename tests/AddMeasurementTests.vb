@@ -271,8 +271,8 @@ Public Class AddMeasurementTests
     ''' <summary>
     ''' The stand-in devices' fat for what they were sent: 1.2 BMI + 0.23 age - 10.8 (a man) - 5.4.
     ''' </summary>
-    Private Shared Function StandInFat(ByVal Age As Integer, ByVal Weight As Double) As String
-        Return Trim(Str(Math.Round(1.2 * Weight / 1.75 ^ 2 + 0.23 * Age - 10.8 - 5.4, 1)))
+    Private Shared Function StandInFat(ByVal Age As Integer, ByVal Weight As Double, Optional ByVal Height As Double = 1.75) As String
+        Return Trim(Str(Math.Round(1.2 * Weight / Height ^ 2 + 0.23 * Age - 10.8 - 5.4, 1)))
     End Function
 
     Private Shared Function Methods(ByVal Add As AddMeasurement) As String()
@@ -301,11 +301,14 @@ Public Class AddMeasurementTests
 
     ''' <summary>
     ''' The Multi-Nurse on its default ports: the scale's weight is taken, then the cuff's fat for the
-    ''' seeded man's age and the dialog's height.
+    ''' man's age and the dialog's height. The frame takes whole centimetres; with 170.5 and an odd age
+    ''' its check byte summed the half and rounded to another sum, and the cuff refused the frame.
     ''' </summary>
     <Fact>
     Public Sub TheMultiNurseMethodGivesTheCuffsFatAndTheScalesWeight()
         Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow(), Add As AddMeasurement = Dialog(Window, 0)
+            Window.CurrentUser.BirthDate = Today.AddYears(-41).AddDays(-100)
+            Find(Of TextBox)(Add, "txtHeight").Text = "170.5"
             WhenShown("MultiNurseMsr", Sub(Nurse)
                                            Dim Button1 As Button = Find(Of Button)(Nurse, "Button1")
                                            Dialogs.Raise(Nurse, "Activated")
@@ -317,9 +320,11 @@ Public Class AddMeasurementTests
                                                Button1.PerformClick()
                                            Next
                                            Find(Of Button)(Nurse, "btnMeasure").PerformClick()
+                                           ' A refused frame leaves btnMeasure off; the window is closed then, with no method.
+                                           Nurse.Close()
                                        End Sub)
             Find(Of Button)(Add, "btnReadBodyFat").ContextMenu.MenuItems(5).PerformClick()
-            Assert.Equal({"Multi-Nurse " & StandInFat(Window.CurrentUser.Age, 78.5)}, Methods(Add))
+            Assert.Equal({"Multi-Nurse " & StandInFat(41, 78.5, 1.7)}, Methods(Add))
             Assert.Equal("78.5", Find(Of TextBox)(Add, "txtWeight").Text)
         End Using
     End Sub

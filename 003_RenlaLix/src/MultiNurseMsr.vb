@@ -252,7 +252,7 @@ L0:
     End Function
 
 
-    Public Function CuffMeasure(ByVal mHeight As Double, ByVal mWeight As Double, ByVal mGender As CuffGenders, ByVal mAge As Integer) As CuffReply
+    Public Function CuffMeasure(ByVal mHeight As Integer, ByVal mWeight As Double, ByVal mGender As CuffGenders, ByVal mAge As Integer) As CuffReply
         ' RUN CUFF MEASSURE ==============================================================
         Dim CuffSaid As String = ""
         CuffOutput = ""
