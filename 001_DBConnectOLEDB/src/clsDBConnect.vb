@@ -131,6 +131,7 @@ Public Class clsDBConnect
             DrSelect = OLEDBComm.ExecuteReader
         Catch ex As Exception
             Debugger.Break()
+            Throw
         End Try
         OLEDBComm.Dispose()
         OLEDBComm = Nothing
@@ -186,6 +187,7 @@ Public Class clsDBConnect
             RetVal = OLEDBComm.ExecuteNonQuery
         Catch ex As Exception
             Debugger.Break()
+            Throw
         End Try
         Return RetVal
     End Function
@@ -318,7 +320,11 @@ Public Class clsDBConnect
         Dim dr As OleDb.OleDbDataReader
         dr = SelectSQL(SQLQuery)
         While dr.Read
-            RetVal.Add(CType(dr.Item(0), String))
+            If dr.IsDBNull(0) Then
+                RetVal.Add(Nothing)
+            Else
+                RetVal.Add(CType(dr.Item(0), String))
+            End If
         End While
         dr.Close()
         Return RetVal
