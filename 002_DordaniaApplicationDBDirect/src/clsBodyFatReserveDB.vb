@@ -452,6 +452,10 @@ Protected blnStartHeight as Boolean
         End if
 
 
+        If strSet.Length = 0 Then
+            Exit Sub
+        End If
+
         ' Added last because its placeholder follows all SET placeholders. Moving it would shift
         ' the positional binding.
         OLEDBParam.Add("@PrimaryKey_BodyFatReserveID", Data.OleDb.OleDbType.BigInt, intBodyFatReserveID, ParameterDirection.Input)
