@@ -85,7 +85,7 @@ Public Class clsDBConnect
         SQLA.SelectCommand.CommandType = SQLCommandType
         SQLA.SelectCommand.Parameters.Add(OLEDBParam)
         Try : SQLA.Fill(temDS)
-        Catch ex As Exception : Stop
+        Catch ex As Exception : Stop : Throw
         End Try
         SQLA = Nothing
         Return temDS
@@ -96,7 +96,7 @@ Public Class clsDBConnect
         Dim temDS As DataSet = New DataSet
         SQLA.SelectCommand.CommandTimeout = Me.QueriesTimeout
         Try : SQLA.Fill(temDS)
-        Catch ex As Exception : Stop
+        Catch ex As Exception : Stop : Throw
         End Try
         SQLA = Nothing
         Return temDS
@@ -117,7 +117,7 @@ Public Class clsDBConnect
         Next
         MyCmd.CommandType = SQLCommandType
         Try : MyDtR = MyCmd.ExecuteReader
-        Catch ex As Exception : Stop
+        Catch ex As Exception : Stop : Throw
         End Try
 
         MyCmd.Dispose()
@@ -134,6 +134,7 @@ Public Class clsDBConnect
             Return MyDtR
         Catch ex As Exception
             Stop
+            Throw
         End Try
 
         MyCmd = Nothing
@@ -148,7 +149,7 @@ Public Class clsDBConnect
         MyCmd.CommandType = OLEDBCommandType
         MyCmd.Parameters.Add(OLEDBParam)
         Try : MyDtR = MyCmd.ExecuteReader
-        Catch ex As Exception : Stop
+        Catch ex As Exception : Stop : Throw
         End Try
         MyCmd = Nothing
         Return MyDtR
@@ -167,7 +168,7 @@ Public Class clsDBConnect
             MyCmd.Parameters.Add(OLEDBParamCOL.Item(intX))
         Next
         Try : AffectedRows = MyCmd.ExecuteNonQuery
-        Catch ex As Exception : Stop
+        Catch ex As Exception : Stop : Throw
         End Try
         Return AffectedRows
     End Function
@@ -177,7 +178,7 @@ Public Class clsDBConnect
         MyCmd.CommandTimeout = Me.QueriesTimeout
         MyCmd.CommandType = CommandType.Text
         Try : AffectedRows = MyCmd.ExecuteNonQuery
-        Catch ex As Exception : Stop
+        Catch ex As Exception : Stop : Throw
         End Try
         Return AffectedRows
     End Function
@@ -266,7 +267,7 @@ Public Class clsDBConnect
         Dim tmp As New Collections.Specialized.StringCollection
         Dim tmpR As OleDb.OleDbDataReader = Me.SelectSQL(SQLQuery)
         While tmpR.Read
-            tmp.Add(tmpR(0))
+            If tmpR.IsDBNull(0) Then tmp.Add(Nothing) Else tmp.Add(tmpR(0))
         End While
         tmpR.Close()
         Return tmp

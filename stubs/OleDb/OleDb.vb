@@ -284,6 +284,10 @@ Namespace System.Data.OleDb
             End Get
         End Property
 
+        Public Function IsDBNull(ByVal ordinal As Integer) As Boolean
+            Return Item(ordinal) Is DBNull.Value
+        End Function
+
         Public Sub Close()
             prvRows.Clear()
         End Sub
