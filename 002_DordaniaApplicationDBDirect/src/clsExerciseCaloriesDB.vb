@@ -126,28 +126,34 @@ Public Class clsExerciseCaloriesDB
 		Dim mDataReader As OleDbDataReader
 		mDataReader = DBConnect.SelectSQL(SQLQuery)
 		        
-		If mDataReader.Read Then
-			LoadByReader(mDataReader)
-			LoadBySQLQuery = True
-		Else
-			' With no row, the object is cleared rather than keeping its previous contents.
-			Reset()
-		End If
-		' The reader is closed on both paths before returning.
-		mDataReader.Close()
+		Try
+			If mDataReader.Read Then
+				LoadByReader(mDataReader)
+				LoadBySQLQuery = True
+			Else
+				' With no row, the object is cleared rather than keeping its previous contents.
+				Reset()
+			End If
+		Finally
+			' The reader is closed on both paths before returning.
+			mDataReader.Close()
+		End Try
 	End Function
 	Public Function LoadBySQLQuery(ByVal SQLQuery As String, ByRef OLEDBParam As clsOLEDBParamCOL) As Boolean
 		LoadBySQLQuery = False
 		Dim mDataReader As OleDbDataReader
 		mDataReader = DBConnect.SelectSQL(SQLQuery, OLEDBParam, CommandType.Text)
 		        
-		If mDataReader.Read Then
-			LoadByReader(mDataReader)
-			LoadBySQLQuery = True
-		Else
-			Reset()
-		End If
-		mDataReader.Close()
+		Try
+			If mDataReader.Read Then
+				LoadByReader(mDataReader)
+				LoadBySQLQuery = True
+			Else
+				Reset()
+			End If
+		Finally
+			mDataReader.Close()
+		End Try
 	End Function
 	         
 	         
@@ -346,13 +352,16 @@ Public Class clsExerciseCaloriesDBCOL
 		Reset()
 		Dim tmpExerciseCalories As clsExerciseCaloriesDB
 		 
-		While objReader.Read
-			tmpExerciseCalories = GetNewObject()
-			tmpExerciseCalories.LoadByReader(objReader)
-			Add(tmpExerciseCalories)
-			tmpCOUNT = tmpCOUNT + 1
-		End While
-		objReader.Close()
+		Try
+			While objReader.Read
+				tmpExerciseCalories = GetNewObject()
+				tmpExerciseCalories.LoadByReader(objReader)
+				Add(tmpExerciseCalories)
+				tmpCOUNT = tmpCOUNT + 1
+			End While
+		Finally
+			objReader.Close()
+		End Try
 		Return tmpCOUNT
 	End Function
 	     
