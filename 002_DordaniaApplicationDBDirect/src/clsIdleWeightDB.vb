@@ -343,6 +343,7 @@ Public Class clsIdleWeightDB
         ' and binding is by position.
         OleDBParam.Add("@PrimaryKey_FieldID", OleDbType.BigInt, intFieldID, ParameterDirection.Input)
 
+        If strFields.Length = 0 Then Exit Sub
         strSQL = "Update tblIdleWeight Set " & strFields & " Where FieldID = @PrimaryKey_FieldID"
         DBConnect.ExecuteNonQuery(strSQL, OleDBParam)
     End Sub
