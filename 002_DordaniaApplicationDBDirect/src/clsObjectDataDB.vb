@@ -280,6 +280,7 @@ Public Class clsObjectDataDB
 			strSetList += "ObjectType = @ObjectType"
 			objOLEDBParamCOL.Add("@ObjectType", OleDbType.Integer, intObjectType, ParameterDirection.Input)
 		End If
+		If strSetList.Length = 0 Then Exit Sub
 		' The key parameter is added last because its placeholder is the last in the statement,
 		' and binding is positional.
 		objOLEDBParamCOL.Add("@PrimaryKey_ObjectDataID", OleDbType.BigInt, intObjectDataID, ParameterDirection.Input)
