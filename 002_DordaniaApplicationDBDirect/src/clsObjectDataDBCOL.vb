@@ -109,13 +109,16 @@ Public Class clsObjectDataDBCOL
 		Dim tmpObject As clsObjectDataDB
 
 		Call Reset()
-		While objReader.Read
-			tmpObject = GetNewObject()
-			Call tmpObject.LoadByReader(objReader)
-			Call Add(tmpObject)
-			cntLoad = cntLoad + 1
-		End While
-		objReader.Close()
+		Try
+			While objReader.Read
+				tmpObject = GetNewObject()
+				Call tmpObject.LoadByReader(objReader)
+				Call Add(tmpObject)
+				cntLoad = cntLoad + 1
+			End While
+		Finally
+			objReader.Close()
+		End Try
 		Return cntLoad
 	End Function
 	Default Public Property Item(ByVal Index As Integer) As clsObjectDataDB
