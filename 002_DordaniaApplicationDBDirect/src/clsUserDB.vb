@@ -138,7 +138,7 @@ Public Class clsUserDB
 		If DBConnect.CheckValueIntact(objReader, "ExerciseIntensity", False) Then intExerciseIntensity = objDataReader("ExerciseIntensity")
 		If DBConnect.CheckValueIntact(objReader, "FirstName", False) Then strFirstName = objDataReader("FirstName")
 		If DBConnect.CheckValueIntact(objReader, "Gender", False) Then bytGender = objDataReader("Gender")
-		strGroupName = objDataReader("GroupName")
+		If DBConnect.CheckValueIntact(objReader, "GroupName", False) Then strGroupName = objDataReader("GroupName")
 		If DBConnect.CheckValueIntact(objReader, "Height", False) Then sngHeight = objDataReader("Height")
 		If DBConnect.CheckValueIntact(objReader, "IDNumber", False) Then strIDNumber = objDataReader("IDNumber")
 		If DBConnect.CheckValueIntact(objReader, "LastName", False) Then strLastName = objDataReader("LastName")
@@ -200,18 +200,20 @@ Public Class clsUserDB
 
 		objReader = DBConnect.SelectSQL(SQLQuery, OLEDBParam, CommandType.Text)
 
-		'- Load the next entry
-		If objReader.Read() Then
-			Call LoadByReader(objReader)
-			blnRecordExists = True
-		Else
-			' With no row, Reset clears the previous record's values and flags so the object does
-			' not keep them, and the method returns False.
-			Call Reset()
-		End If
-
-		' Close the reader
-		objReader.Close()
+		Try
+			'- Load the next entry
+			If objReader.Read() Then
+				Call LoadByReader(objReader)
+				blnRecordExists = True
+			Else
+				' With no row, Reset clears the previous record's values and flags so the object does
+				' not keep them, and the method returns False.
+				Call Reset()
+			End If
+		Finally
+			' Close the reader
+			objReader.Close()
+		End Try
 
 		' Return if the next entry exists.
 		Return blnRecordExists
