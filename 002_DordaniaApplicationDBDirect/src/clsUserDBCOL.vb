@@ -97,22 +97,24 @@ Public Class clsUserDBCOL : Inherits CollectionBase
         Reset()
         NumRecords = 0
         ' Get the records from the DB
-        Do While objReader.Read
-            ' Get a new instance of the class
-            DBL = GetNewObject()
+        Try
+            Do While objReader.Read
+                ' Get a new instance of the class
+                DBL = GetNewObject()
 
-            'Add the record to the instance
-            DBL.LoadByReader(objReader)
+                'Add the record to the instance
+                DBL.LoadByReader(objReader)
 
-            ' Add the class to the Instance
-            Add(DBL)
+                ' Add the class to the Instance
+                Add(DBL)
 
-            ' Increment the counter
-            NumRecords = NumRecords + 1
-        Loop
-
-        ' Close and clean the objects
-        objReader.Close()
+                ' Increment the counter
+                NumRecords = NumRecords + 1
+            Loop
+        Finally
+            ' Close and clean the objects
+            objReader.Close()
+        End Try
 
         ' Returns the number of records
         LoadByReader = NumRecords
