@@ -96,12 +96,19 @@ Public Class Device6100
             End Try 'if there is an error skip it.
             If temp = "" Then ' makes sure temp is not null or ""
             Else
-                LogText &= temp
-                lstLog.Items.Add(temp)
-                lstLog.SelectedIndex = lstLog.Items.Count - 1
-                Response() 'sends this function to be processed.
+                Try
+                    Me.BeginInvoke(New ReceivedHandler(AddressOf HandleReceived), temp)
+                Catch ex As Exception
+                End Try
             End If
         End While
+    End Sub
+    Private Delegate Sub ReceivedHandler(ByVal temp As String)
+    Private Sub HandleReceived(ByVal temp As String)
+        LogText &= temp
+        lstLog.Items.Add(temp)
+        lstLog.SelectedIndex = lstLog.Items.Count - 1
+        Response() 'sends this function to be processed.
     End Sub
     '/////////////////////////////////////////////////////////////////////////////////
     ' Status Update
@@ -165,9 +172,11 @@ Public Class Device6100
             ' The result line is split on "|", and field 12 (the 13th field) holds the percentage.
             ' Val reads the leading number, so "23.4%" gives 23.4, and non-numeric text gives 0.
             Dim Data() As String = Split(LogText, "|")
-            Result = Val(Data(12).Replace("%", ""))
-            LogText = ""
-            Me.Close()
+            If Data.Length > 12 Then
+                Result = Val(Data(12).Replace("%", ""))
+                LogText = ""
+                Me.Close()
+            End If
         ElseIf InStr(LogText, "ERROR") Then
             MsgBox("התרחשה שגיאה במהלך המדידה")
             LogText = ""
