@@ -117,7 +117,7 @@ Public Class FoodRow
             ' A unit like "30 גרם" is a portion weight: amount 2 becomes 60 and the unit is
             ' cleared.
             If Me.Unit.Contains(" גרם") Then
-                Me.Amount = Me.Amount * CDbl(Me.Unit.Replace(" גרם", ""))
+                Me.Amount = Me.Amount * CDbl(Me.Unit.Replace(" גרמים", "").Replace(" גרם", ""))
                 Me.Unit = Nothing
             End If
 
