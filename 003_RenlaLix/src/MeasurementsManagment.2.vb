@@ -385,24 +385,30 @@ Partial Public Class MeasurementsManagment
                 "Data Source=Static.mdb;" &
                 "Jet OLEDB:Database Password=<static-db-password>;"
             Dim dbConn As New OleDbConnection(strConn)
-            Dim cmd As OleDbCommand
-            Dim dr As OleDbDataReader
-            dbConn.Open()
-            ' OLE DB with Jet binds "?" placeholders by position and ignores the parameter names,
-            ' so the three AddWithValue calls must stay in the order Age_Min, Age_Max, Gender. The
-            ' age range is half-open: a row with Age_Min 12 and Age_Max 13 matches age 12 but not
-            ' age 13.
-            cmd = New OleDbCommand("SELECT * FROM tblBMI WHERE Age_Min<=? AND Age_Max>? AND Gender=?", dbConn)
-            cmd.Parameters.AddWithValue("@AgeMin", age)
-            cmd.Parameters.AddWithValue("@AgeMax", age)
-            cmd.Parameters.AddWithValue("@Gender", gender)
-            dr = cmd.ExecuteReader()
-            dr.Read()
-            ' Columns are read by ordinal from SELECT *, so indexes 4 and 5 depend on the column
-            ' order of tblBMI. They hold BMI values, which are turned into weights by multiplying
-            ' by height in metres squared below.
-            fBMI_Low = dr(4)
-            fBMI_High = dr(5)
+            Dim cmd As OleDbCommand = Nothing
+            Dim dr As OleDbDataReader = Nothing
+            Try
+                dbConn.Open()
+                ' OLE DB with Jet binds "?" placeholders by position and ignores the parameter names,
+                ' so the three AddWithValue calls must stay in the order Age_Min, Age_Max, Gender. The
+                ' age range is half-open: a row with Age_Min 12 and Age_Max 13 matches age 12 but not
+                ' age 13.
+                cmd = New OleDbCommand("SELECT * FROM tblBMI WHERE Age_Min<=? AND Age_Max>? AND Gender=?", dbConn)
+                cmd.Parameters.AddWithValue("@AgeMin", age)
+                cmd.Parameters.AddWithValue("@AgeMax", age)
+                cmd.Parameters.AddWithValue("@Gender", gender)
+                dr = cmd.ExecuteReader()
+                dr.Read()
+                ' Columns are read by ordinal from SELECT *, so indexes 4 and 5 depend on the column
+                ' order of tblBMI. They hold BMI values, which are turned into weights by multiplying
+                ' by height in metres squared below.
+                fBMI_Low = dr(4)
+                fBMI_High = dr(5)
+            Finally
+                If dr IsNot Nothing Then dr.Close()
+                If cmd IsNot Nothing Then cmd.Dispose()
+                dbConn.Dispose()
+            End Try
 
             fBMI_Low = (Measurement.Height / 100) ^ 2 * fBMI_Low
             fBMI_High = (Measurement.Height / 100) ^ 2 * fBMI_High
@@ -580,7 +586,7 @@ Partial Public Class MeasurementsManagment
 
         If Measurement.BodyFat > BFR.S3 Then
             showSegment = "FatTooHigh"
-            differ = Measurement.BodyFat - BFR.S4
+            differ = Measurement.BodyFat - BFR.S3
         End If
 
 
