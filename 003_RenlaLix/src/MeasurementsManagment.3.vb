@@ -17,7 +17,7 @@ Partial Public Class MeasurementsManagment
     ''' Returns True whenever Val gives 0, so "", "0" and non-numeric text all count as empty.
     ''' </summary>
     Function EmptyValue(ByVal sValue) As Boolean
-        If Str(sValue) <> "" And Val(sValue) <> 0 Then
+        If CStr(sValue) <> "" And Val(sValue) <> 0 Then
             Return False
         Else
             Return True
@@ -28,7 +28,7 @@ Partial Public Class MeasurementsManagment
     ''' with sFormat.
     ''' </summary>
     Function FormatNotEmpty(ByVal sValue As String, ByVal sFormat As String) As String
-        If sValue = "" Or sValue = 0 Then
+        If sValue = "" OrElse Val(sValue) = 0 Then
             Return "<לא הוזן>"
         Else
             Return Format(Val(sValue), sFormat)
@@ -112,18 +112,18 @@ Partial Public Class MeasurementsManagment
         Dim xSituation As String
         Dim xBodyFat As String
         xSituation = 0
+        xBodyFat = 0
         If Measurement.BodyFat > oBodyFatRecommend.S1 Then xBodyFat = 1
         If Measurement.BodyFat > oBodyFatRecommend.S2 Then xBodyFat = 2
         If Measurement.BodyFat > oBodyFatRecommend.S3 Then xBodyFat = 3
         If Measurement.BodyFat > oBodyFatRecommend.S4 Then xBodyFat = 4
         If Measurement.BodyFat > oBodyFatRecommend.S5 Then xBodyFat = 5
         If Measurement.BodyFat > oBodyFatRecommend.S6 Then xBodyFat = 6
-        xBodyFat = 0
-        If Measurement.Weight > oIdleWeight.W1 Then xBodyFat = 1
-        If Measurement.Weight > oIdleWeight.W2 Then xBodyFat = 2
-        If Measurement.Weight > oIdleWeight.W3 Then xBodyFat = 3
-        If Measurement.Weight > oIdleWeight.W4 Then xBodyFat = 4
-        If Measurement.Weight > oIdleWeight.W5 Then xBodyFat = 5
+        If Measurement.Weight > oIdleWeight.W1 Then xSituation = 1
+        If Measurement.Weight > oIdleWeight.W2 Then xSituation = 2
+        If Measurement.Weight > oIdleWeight.W3 Then xSituation = 3
+        If Measurement.Weight > oIdleWeight.W4 Then xSituation = 4
+        If Measurement.Weight > oIdleWeight.W5 Then xSituation = 5
         Select Case xSituation
             Case 0
             Case 1
@@ -207,8 +207,8 @@ Partial Public Class MeasurementsManagment
         Dim Gender As Integer = Measurement.GetUser.Gender
         Dim P3 As Single, P85 As Single, P97 As Single
         Dim StartBar As Single = 0
-        ' Reads the child BMI percentiles from the local Jet database; the connection and reader
-        ' are left open when this method returns.
+        ' Reads the child BMI percentiles from the local Jet database; the reader and connection
+        ' are closed once the values are read.
         Dim mConnection As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=Static.mdb;Jet OLEDB:Database Password=<password>;")
         mConnection.Open()
         ' OLE DB binds "?" markers by position and ignores the parameter names, so the three
@@ -224,6 +224,8 @@ Partial Public Class MeasurementsManagment
         P3 = dr.Item(4)
         P85 = dr.Item(5)
         P97 = dr.Item(6)
+        dr.Close()
+        mConnection.Close()
         ' The scale runs from 60% of P3 to 130% of P97. For example, P3 = 14 and P97 = 20 give a
         ' range of 8.4 to 26.
         StartBar = P3 * 0.6
