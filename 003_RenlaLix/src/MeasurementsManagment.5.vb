@@ -406,6 +406,7 @@ Partial Public Class MeasurementsManagment
 	End Sub
 	
 	Private Sub mnuG2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuG2.Click
+		If MeasurementCOL.Count = 0 Then MsgBox("לא קיימות מדידות") : Exit Sub
 		Dim Report As Object = GetReportContent("Growth")
 		Report = ReplaceReportValues(Report, MeasurementCOL(0), "")
 		' Drawn before ViewReport so the saved chart is ready when the report opens.
@@ -626,6 +627,7 @@ Partial Public Class MeasurementsManagment
 						.FoodMenu = Frm.txtDays
 						.Recommendation = ""
 						If Frm.mnuAnamnesis.Checked Then .Recommendation = "(א)"
+						.Summary = Frm.txtRecommendations.Text
 					End With
 				End If
 				
