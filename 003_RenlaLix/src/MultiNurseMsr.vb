@@ -207,9 +207,10 @@ L0:
             Dim ret As String = ReadAll()
             If (InStr(ret, "W") > 0) Then
                 Dim index As Integer = InStrRev(ret, "W")
-                ' The five characters after the last "W" are converted to Double. Non-numeric text
-                ' throws here.
+                ' The five characters after the last "W" are converted to Double. Empty or
+                ' non-numeric text returns 0 and counts as a failed read.
                 ret = Mid(ret, index + 1)
+                If Not IsNumeric(Mid(ret, 1, 5)) Then Return (0)
                 ' Timer1_Tick calls GetWeight again, which re-arms the timer. The weight is polled
                 ' each second until a read fails or the caption is "מדידה" or "בטל".
                 Timer1.Enabled = True
@@ -261,7 +262,7 @@ L0:
         ' gender (2), "01" and the checksum. Fill only pads, so height or age over 255, or weight
         ' of 6553.6 or more, lengthens the frame.
         Dim re As String = Fill(Hex(mHeight), 2)
-        Dim we As String = Fill(Hex(Int(mWeight * 10)), 4)
+        Dim we As String = Fill(Hex(CLng(mWeight * 10)), 4)
         Dim ag As String = Fill(Hex(mAge), 2)
         Dim ge As String = Fill(Hex(mGender), 2)
         ' Calculate and send CRC
@@ -316,7 +317,7 @@ L0:
         CuffOutput = Mid(TextAll, InStr(TextAll, "OEM"))
         ' A fat reading of 3.5 or less counts as no reading. Clearing CuffOutput makes every
         ' getter return only its bias.
-        If (CuffGetFat() + BIAS_FAT <= 3.5) Then CuffOutput = "" : Return CuffReply.MEASURE_NO_FAT
+        If (CuffGetFat() <= 3.5) Then CuffOutput = "" : Return CuffReply.MEASURE_NO_FAT
         Return CuffReply.OK
     End Function
 
