@@ -42,6 +42,7 @@ Partial Public Class frmActivitiesBuild
             If temp(i) <> "" Then
                 Dim vals() As String
                 vals = temp(i).Split(";")
+                If UBound(vals) < 3 Then ReDim Preserve vals(0 To 3)
                 ListView1.Items.Add(NewItem(vals(0), vals(1), vals(2), vals(3)))
             End If
         Next i
@@ -300,6 +301,7 @@ Partial Public Class frmActivitiesBuild
         PValue = CDbl(crtItem.SubItems(1).Text) / CurrentUser.Weight / CDbl(crtItem.SubItems(2).Text)
         cmbActivity.Text = crtItem.SubItems(3).Text
         numDuration.Text = crtItem.SubItems(2).Text
+        lblCal.Text = crtItem.SubItems(1).Text
 
         crtItem = Nothing
         cmbTheme.Enabled = False
@@ -466,8 +468,9 @@ Partial Public Class frmActivitiesBuild
             fileName = OpenFileDialog1.FileName
 
             Dim inFile As StreamReader = New StreamReader(fileName, System.Text.Encoding.UTF8)
-            ' The array is replaced by however many parts the file contains.
+            ' The array is replaced by however many parts the file contains, padded to eight days.
             txtDays = Split(inFile.ReadToEnd, "<")
+            If UBound(txtDays) < 7 Then ReDim Preserve txtDays(0 To 7)
             inFile.Close()
             txt2Lists(ActiveDay)
             UpdateSums()
