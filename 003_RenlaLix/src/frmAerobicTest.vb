@@ -26,25 +26,31 @@ Public Class frmAerobicTest
         'Connecting the DataBase 
         Dim xConString As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=Static.mdb;Jet OLEDB:Database Password=<db-password>;"
         Dim xConnect As New OleDb.OleDbConnection(xConString)
+        Using xConnect
 
-        'Select the Table which holds the Vo2Max table 
-        xConnect.Open()
-        ' Ranges are half-open, Age_Min <= age < Age_Max, so a boundary age matches one row only.
-        ' OleDb binds "?" by position, so the AddWithValue order must follow the placeholders.
-        Dim xSelectVo2MaxCommand As New OleDb.OleDbCommand("SELECT * FROM " & cstTableVo2Max & " WHERE " & cstFieldAgeMin & "<=? AND " & cstFieldAgeMax & ">? AND " & cstFieldGender & "=?", xConnect)
-        xSelectVo2MaxCommand.Parameters.AddWithValue("@AgeMin", xAge)
-        xSelectVo2MaxCommand.Parameters.AddWithValue("@AgeMax", xAge)
-        xSelectVo2MaxCommand.Parameters.AddWithValue("@Gender", CInt(xGender))
-        Dim xVo2MaxReader As OleDb.OleDbDataReader
-        xVo2MaxReader = xSelectVo2MaxCommand.ExecuteReader()
+            'Select the Table which holds the Vo2Max table 
+            xConnect.Open()
+            ' Ranges are half-open, Age_Min <= age < Age_Max, so a boundary age matches one row only.
+            ' OleDb binds "?" by position, so the AddWithValue order must follow the placeholders.
+            Dim xSelectVo2MaxCommand As New OleDb.OleDbCommand("SELECT * FROM " & cstTableVo2Max & " WHERE " & cstFieldAgeMin & "<=? AND " & cstFieldAgeMax & ">? AND " & cstFieldGender & "=?", xConnect)
+            xSelectVo2MaxCommand.Parameters.AddWithValue("@AgeMin", xAge)
+            xSelectVo2MaxCommand.Parameters.AddWithValue("@AgeMax", xAge)
+            xSelectVo2MaxCommand.Parameters.AddWithValue("@Gender", CInt(xGender))
+            Dim xVo2MaxReader As OleDb.OleDbDataReader
+            xVo2MaxReader = xSelectVo2MaxCommand.ExecuteReader()
+            Using xVo2MaxReader
 
-        'Analyze the rules and calculate Vo2Max 
-        xVo2MaxReader.Read()
+                'Analyze the rules and calculate Vo2Max 
+                If Not xVo2MaxReader.Read() Then
+                    Return Double.NaN
+                End If
 
-        ' The level columns follow the first four columns, read by ordinal, so the table's column
-        ' order is part of the contract. Only the first matching row is used. With no match, Read
-        ' returns False and reading Item throws.
-        Return CDbl(xVo2MaxReader.Item(4 + CInt(xLevel)))
+                ' The level columns follow the first four columns, read by ordinal, so the table's column
+                ' order is part of the contract. Only the first matching row is used. With no match, Read
+                ' returns False and NaN is returned.
+                Return CDbl(xVo2MaxReader.Item(4 + CInt(xLevel)))
+            End Using
+        End Using
 
     End Function
 
@@ -93,39 +99,46 @@ Public Class frmAerobicTest
             'Connecting the DataBase 
             Dim xConString As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=Static.mdb;Jet OLEDB:Database Password=<db-password>;"
             Dim xConnect As New OleDb.OleDbConnection(xConString)
+            Using xConnect
 
 
-            'Select the Table which holds the rules 
-            xConnect.Open()
-            ' Both age and run time use half-open ranges. Columns 5, 6 and 7 are read by ordinal
-            ' as VO2max, rank and level coefficient.
-            Dim xSelectVo2MaxCommand As New OleDb.OleDbCommand("SELECT * FROM " & cstTableRun2000 & " WHERE " & cstFieldAgeMin & "<=? AND " & cstFieldAgeMax & ">? AND " & cstFieldRunMin & "<=? AND " & cstFieldRunMax & ">?", xConnect)
-            xSelectVo2MaxCommand.Parameters.AddWithValue("@AgeMin", xAge)
-            xSelectVo2MaxCommand.Parameters.AddWithValue("@AgeMax", xAge)
-            xSelectVo2MaxCommand.Parameters.AddWithValue("@RunMin", xRunTime)
-            xSelectVo2MaxCommand.Parameters.AddWithValue("@RunMax", xRunTime)
-            Dim xVo2MaxReader As OleDb.OleDbDataReader
-            xVo2MaxReader = xSelectVo2MaxCommand.ExecuteReader()
+                'Select the Table which holds the rules 
+                xConnect.Open()
+                ' Both age and run time use half-open ranges. Columns 5, 6 and 7 are read by ordinal
+                ' as VO2max, rank and level coefficient.
+                Dim xSelectVo2MaxCommand As New OleDb.OleDbCommand("SELECT * FROM " & cstTableRun2000 & " WHERE " & cstFieldAgeMin & "<=? AND " & cstFieldAgeMax & ">? AND " & cstFieldRunMin & "<=? AND " & cstFieldRunMax & ">?", xConnect)
+                xSelectVo2MaxCommand.Parameters.AddWithValue("@AgeMin", xAge)
+                xSelectVo2MaxCommand.Parameters.AddWithValue("@AgeMax", xAge)
+                xSelectVo2MaxCommand.Parameters.AddWithValue("@RunMin", xRunTime)
+                xSelectVo2MaxCommand.Parameters.AddWithValue("@RunMax", xRunTime)
+                Dim xVo2MaxReader As OleDb.OleDbDataReader
+                xVo2MaxReader = xSelectVo2MaxCommand.ExecuteReader()
+                Using xVo2MaxReader
 
 
-            'Analyze the VO2Max rules and calculate Vo2Max 
-            xVo2MaxReader.Read()
+                    'Analyze the VO2Max rules and calculate Vo2Max 
+                    If Not xVo2MaxReader.Read() Then
+                        MsgBox("תוצאת הריצה אינה נמצאת בטבלת הנתונים")
+                        Exit Sub
+                    End If
 
 
-            xVo2Max = xVo2MaxReader.Item(5)
-            AerobicRank = xVo2MaxReader.Item(6)
-            ' The level scales the heart rate reserve. For example, age 30, rest 60 and level 0.7
-            ' give 60 + 0.7 * (220 - 30 - 60) = 151.
-            xLevel = xVo2MaxReader.Item(7)
-            'Analyze and calculate the target pulse 
-            xPulse = xPulse + xLevel * (220 - xAge - xPulse)
+                    xVo2Max = xVo2MaxReader.Item(5)
+                    AerobicRank = xVo2MaxReader.Item(6)
+                    ' The level scales the heart rate reserve. For example, age 30, rest 60 and level 0.7
+                    ' give 60 + 0.7 * (220 - 30 - 60) = 151.
+                    xLevel = xVo2MaxReader.Item(7)
+                    'Analyze and calculate the target pulse 
+                    xPulse = xPulse + xLevel * (220 - xAge - xPulse)
 
-            AerobicVo2Max = xVo2Max
-            AerobicTargetPulse = xPulse
+                    AerobicVo2Max = xVo2Max
+                    AerobicTargetPulse = xPulse
 
-            ' Closed only on this success path.
-            xVo2MaxReader.Close()
-            xConnect.Close()
+                    ' Also closed when leaving the Using blocks on any path.
+                    xVo2MaxReader.Close()
+                    xConnect.Close()
+                End Using
+            End Using
 
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
@@ -214,6 +227,11 @@ Public Class frmAerobicTest
             'Analyze Vo2Max 
             xVo2Max = Vo2MaxByDivuah(xAge, xGender, enmLevel.High)
             xLevel = 0.9
+        End If
+
+        If Double.IsNaN(xVo2Max) Then
+            MsgBox("לא נמצאו נתונים מתאימים לגיל ולמין הנבדק")
+            Exit Sub
         End If
 
         'Analyze and calculate the target pulse 

@@ -226,6 +226,7 @@ Namespace System.Data.OleDb
     ''' the file) outlives ExecuteReader, even where the program leaves a reader open.
     ''' </summary>
     Public Class OleDbDataReader
+        Implements IDisposable
         Private ReadOnly prvNames As New List(Of String)
         Private ReadOnly prvTypes As New List(Of Type)
         Private ReadOnly prvRows As New List(Of Object())
@@ -290,6 +291,10 @@ Namespace System.Data.OleDb
 
         Public Sub Close()
             prvRows.Clear()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
         End Sub
 
         ''' <summary>
