@@ -75,19 +75,35 @@ Public Class frmBackup
         End If
         ' The connection is closed so the patient file is not held open while it is overwritten.
         DBConnectUser.CloseConn()
+        Dim keepUser As String = ""
+        Dim userSaved As Boolean = False
         Try
+            keepUser = Path.GetTempFileName()
+            File.Copy(DataBaseFileNameUser, keepUser, True)
+            userSaved = True
             File.Copy(fl, DataBaseFileNameUser, True)
             File.Copy(flF, Application.StartupPath & "\FoodList.mdb", True)
             didCopy = True
         Catch ex As Exception
             didCopy = False
+            If userSaved Then
+                Try
+                    File.Copy(keepUser, DataBaseFileNameUser, True)
+                Catch
+                End Try
+            End If
         End Try
-        ' On success the application ends, so nothing keeps working on the closed connection.
+        Try
+            If keepUser <> "" Then File.Delete(keepUser)
+        Catch
+        End Try
+        ' The application ends either way, so nothing keeps working on the closed connection.
         If didCopy Then
             MsgBox(GetSystemMessage("Restore.Success"))
             End
         Else
             MsgBox(GetSystemMessage("Restore.Failed"))
+            End
         End If
     End Sub
 
@@ -118,6 +134,7 @@ Public Class frmBackup
         Dim newName As String = Mid(fl, InStr(fl, vbTab) + 1)
         fl = ActivePath & Mid(fl, 1, InStr(fl, vbTab) - 1)
         newName = InputBox("בחר שם חדש עבור גיבוי זה", "", newName)
+        If newName = "" Then Exit Sub
         ' Rewrites the label file, so the new name becomes the first line shown in the list.
         Dim sw As New StreamWriter(fl & ".txt")
         sw.WriteLine(newName)
