@@ -211,6 +211,7 @@ Partial Public Class frmFoodBuild
         Me.Cursor = Cursors.Default
 
         FData = NewFoodSearch.GetItem
+        NewFoodSearch.Dispose()
 
         If FData = "" Then Exit Sub
 
@@ -481,6 +482,7 @@ Partial Public Class frmFoodBuild
                 If Val(.SubItems(1).Text) <> 0 And Math.Abs(Val(.SubItems(1).Text) / Val(.SubItems(2).Text) * 100 - 100) < 10 Then .BackColor = Color.LightSteelBlue
             End With
         Next
+        f.Close()
 
         Dim CalArray() As Integer
         Dim MinArray() As Integer
@@ -562,8 +564,8 @@ Partial Public Class frmFoodBuild
         Return GetSplitNumber(Item, "<"c, 1)
     End Function
     Private Function GiveMoreValues(ByVal Item As String) As String
-        Item = Mid(Item, Item.IndexOf("<") + 1)
-        Item = Mid(Item, Item.IndexOf("<") + 1)
+        Item = Mid(Item, Item.IndexOf("<") + 2)
+        Item = Mid(Item, Item.IndexOf("<") + 2)
         Return Item
     End Function
     ''' <summary>
