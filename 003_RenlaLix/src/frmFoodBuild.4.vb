@@ -381,6 +381,7 @@ Partial Public Class frmFoodBuild
 
         Me.Cursor = Cursors.Default
         Dim SearchValue As String = SearchFrm.GetItem
+        SearchFrm.Dispose()
         ' An empty result means nothing was chosen, and the meal is left unchanged.
         If SearchValue = "" Then Exit Sub
 
