@@ -177,7 +177,9 @@ Partial Public Class frmFoodBuild
         ' The relative path resolves against the current working directory, not
         ' Application.StartupPath, and the ReportsTemp folder must already exist for Save to
         ' succeed.
-        Render.DrawChart(chart).Save("ReportsTemp\CalPie.png")
+        Using ChartImage As Image = Render.DrawChart(chart)
+            ChartImage.Save("ReportsTemp\CalPie.png")
+        End Using
     End Sub
 
     ''' <summary>
@@ -497,6 +499,7 @@ Partial Public Class frmFoodBuild
         Dim CurDayInd As Integer = GetIndexOf(ActiveMealBox, LstViewsArray)
         Dim Ind As Integer = ActiveMealBox.SelectedItems.Item(0).Index
         Dim CopyLine As FoodLine
+        If Ind < 1 Then Exit Sub
         ' The line is swapped with the one above it in Meals. UpdatePage redraws the list, and
         ' then the selection is set on the moved line's new row.
         CopyLine = Meals(ActiveDay, CurDayInd).FoodLines(Ind - 1)
@@ -511,6 +514,7 @@ Partial Public Class frmFoodBuild
         Dim CurDayInd As Integer = GetIndexOf(ActiveMealBox, LstViewsArray)
         Dim Ind As Integer = ActiveMealBox.SelectedItems.Item(0).Index
         Dim CopyLine As FoodLine
+        If Ind >= Meals(ActiveDay, CurDayInd).LinesCount - 1 Then Exit Sub
         ' Same swap, this time with the line below.
         CopyLine = Meals(ActiveDay, CurDayInd).FoodLines(Ind + 1)
         Meals(ActiveDay, CurDayInd).FoodLines(Ind + 1) = Meals(ActiveDay, CurDayInd).FoodLines(Ind)
