@@ -108,6 +108,7 @@ Public Class frmHealth
         While fp.Peek() <> -1
             LST.Items.Add(fp.ReadLine())
         End While
+        fp.Close()
     End Sub
 
     Private Sub Text2Pack(ByVal FileName As String, ByVal LST As System.Windows.Forms.ComboBox, ByVal LBL As System.Windows.Forms.Label)
@@ -118,6 +119,7 @@ Public Class frmHealth
         While fp.Peek() <> -1
             LST.Items.Add(fp.ReadLine())
         End While
+        fp.Close()
     End Sub
 
 #End Region
@@ -310,6 +312,7 @@ Public Class frmHealth
         Const ConnectionString As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=User.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
         Dim cn As System.Data.OleDb.OleDbConnection = New System.Data.OleDb.OleDbConnection(ConnectionString)
         Dim ntotal_record As Integer = 0
+        Dim dr As System.Data.OleDb.OleDbDataReader
         cn.Open()
         ' The date goes into the SQL text as an OLE Automation number and must equal the stored
         ' value exactly.
@@ -361,6 +364,7 @@ Public Class frmHealth
         fldSmokeStatus1.Checked = False
         fldSmokeStatus2.Checked = False
         fldSmokeStatus3.Checked = False
+        fldSmokeStatus.Text = ""
         fldSmokeAmount.Text = ""
         fldSmokeStart.Text = ""
         fldSmokeEnd.Text = ""
