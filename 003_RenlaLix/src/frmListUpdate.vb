@@ -43,6 +43,7 @@ Public Class frmListUpdate
             objList = Nothing
 
         End With
+        objHealth.Dispose()
 
     End Sub
 
