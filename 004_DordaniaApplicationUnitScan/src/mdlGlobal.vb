@@ -156,7 +156,7 @@ Module mdlGlobal
 
                     End If
                 Case 5 '' MODE=5 Child BCM
-                    SD.sampleBF = SD.sampleBF + UnitInfo.kVals(0, index) + UnitInfo.kVals(1, index) * SD.sampleODs.filter1 + UnitInfo.kVals(2, index) * SD.sampleODs.filter2 + UnitInfo.kVals(3, index) * SD.sampleODs.filter1 + UnitInfo.kVals(4, index) * SD.sampleODs.filter2 + UnitInfo.kVals(5, index) * SD.sampleODs.filter1 + UnitInfo.kVals(6, index) * SD.sampleODs.filter2 + UnitInfo.kVals(8, index) * ((LBS * 2.2046R) / ((IN2 / 2.54R) * (IN2 / 2.54R)) / 100)
+                    SD.sampleBF = SD.sampleBF + UnitInfo.kVals(0, index) + UnitInfo.kVals(1, index) * SD.sampleODs.filter1 + UnitInfo.kVals(2, index) * SD.sampleODs.filter2 + UnitInfo.kVals(3, index) * SD.sampleODs.filter1 + UnitInfo.kVals(4, index) * SD.sampleODs.filter2 + UnitInfo.kVals(5, index) * SD.sampleODs.filter1 + UnitInfo.kVals(6, index) * SD.sampleODs.filter2 + UnitInfo.kVals(8, index) * ((LBS / 2.2046R) / ((IN2 * 0.0254R) * (IN2 * 0.0254R)) / 100)
 
                     If SD.sampleBF > 45 Then
                         SD.sampleBF = 45 + SD.sampleBF / 100
@@ -293,10 +293,15 @@ Module mdlGlobal
             ' "T" returns three lines of up to 28 characters. Only the second line is parsed.
             For index = 0 To 2
 
-                GetLine(28, 1, Unit, Line)
+                If GetLine(28, 1, Unit, Line) = False AndAlso index = 1 Then
+                    Return False
+                End If
                 Arr(index) = Line
 
             Next
+            If Arr(1).Length < 18 Then
+                Return False
+            End If
 
             SD.IRed1 = 0
             For index = 0 To 7
@@ -331,37 +336,54 @@ Module mdlGlobal
         Dim Temp As String
         Dim Buffer As String = ""
         Dim index As Integer
+        Dim tStart As Date
 
 
         Unit.Write("r")
         System.Threading.Thread.Sleep(50)
         Temp = ""
         index = 0
+        tStart = Now
         Do While (Temp <> ":")
             Temp = Unit.InputRead
             index += 1
+            If Now.Subtract(tStart).TotalMilliseconds > Unit.Timeout Then
+                Return False
+            End If
         Loop
         Unit.Write("0100" & vbCr)
         Temp = ""
         index = 0
+        tStart = Now
         Do While (Temp <> ":")
             Temp = Unit.InputRead
             index += 1
+            If Now.Subtract(tStart).TotalMilliseconds > Unit.Timeout Then
+                Return False
+            End If
         Loop
 
         Unit.Write("F6" & vbCr)
         Temp = ""
         index = 0
         ' Skips the command echo up to CR before the data block.
+        tStart = Now
         Do While Temp <> vbCr
             Temp = WaitForData(100, Unit)
             index += 1
+            If Now.Subtract(tStart).TotalMilliseconds > Unit.Timeout Then
+                Return False
+            End If
         Loop
         If GetLine(738, 0, Unit, Buffer) = False Then
             Return False
         End If
 
-        UnitInfo = FillUnitInfo(Buffer)
+        Dim Filled As clsUnitInfo = FillUnitInfo(Buffer)
+        If Filled Is Nothing Then
+            Return False
+        End If
+        UnitInfo = Filled
 
 
         If PingUnit(Unit) = True Then
@@ -531,6 +553,9 @@ Module mdlGlobal
             Catch e
             End Try
         End With
+        If Not Success Then
+            Return Nothing
+        End If
         Return UnitInfo
 
     End Function
