@@ -1125,7 +1125,7 @@ Public Class clsMeasurement
 			Return enmDynamicTextBodyFat.High
 		ElseIf Me.BodyFat >= tmpBodyFatRecommend.S4 Then
 			Return enmDynamicTextBodyFat.VeryHigh
-		ElseIf Me.BodyFat >= tmpBodyFatRecommend.S1 And Me.BodyFat <= tmpBodyFatRecommend.S2 Then
+		ElseIf Me.BodyFat >= tmpBodyFatRecommend.S1 And Me.BodyFat < tmpBodyFatRecommend.S3 Then
 			Return enmDynamicTextBodyFat.Normal
 		End If
 	End Function
