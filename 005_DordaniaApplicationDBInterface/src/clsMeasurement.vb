@@ -1087,7 +1087,7 @@ Public Class clsMeasurement
             ' throwing.
             Return (0.2 * Me.CIntake * Me.WS) / (4 * (Me.WE - Me.WI))
          Case "KWS/4(WE-WI)"
-            Return Me.K * Me.WS / 4 * (Me.WE - Me.WI)
+            Return Me.K * Me.WS / (4 * (Me.WE - Me.WI))
          ' Empty formula text returns 0, while unknown text falls through to the last formula.
          Case ""
          Case Else
@@ -1106,7 +1106,7 @@ Public Class clsMeasurement
          Case "02CINWD/4(WE-WI)"
             Return (0.2 * Me.CIntake * WD) / (4 * (Me.WE - Me.WI))
          Case "KWD/4(WE-WI)"
-            Return Me.K * WD / 4 * (Me.WE - Me.WI)
+            Return Me.K * WD / (4 * (Me.WE - Me.WI))
          Case Else
             Return 0.2 * Me.CIntake * 1 / 4 * (Me.WE - Me.WI)
       End Select
