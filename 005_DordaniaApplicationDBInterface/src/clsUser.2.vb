@@ -147,9 +147,10 @@ Public Class clsUser
 
     Public Shadows ReadOnly Property Age() As Int32
         Get
-            ' Age in whole years as days divided by 365, rounded down. For example, 3650 days
-            ' gives 10 and 3649 days gives 9.
-            Return Math.Floor(Now.Subtract(BirthDate).TotalDays / 365)
+            ' Age in whole years, counting a year only once this year's birthday has been reached.
+            Dim Years As Int32 = Today.Year - BirthDate.Year
+            If Today < BirthDate.Date.AddYears(Years) Then Years -= 1
+            Return Years
         End Get
     End Property
     Public Shadows Property DailyActivity() As enmDailyActivity
