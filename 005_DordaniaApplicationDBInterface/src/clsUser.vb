@@ -117,10 +117,11 @@ Public Class clsUser
 #Region "Properties"
     Public ReadOnly Property Age As Integer
         Get
-            ' Whole years as elapsed days / 365, floored. Leap days make it run ahead: 30 years is
-            ' about 10957 days, and it already reads 30 from day 10950, about a week before the
-            ' birthday.
-            Return CType(Math.Floor(Now.Subtract(BirthDate).TotalDays / 365), Integer)
+            ' Whole years completed since BirthDate: the year difference, less one until this
+            ' year's birthday has been reached.
+            Dim intAge As Integer = Now.Year - BirthDate.Year
+            If Now.Date < BirthDate.Date.AddYears(intAge) Then intAge -= 1
+            Return intAge
         End Get
     End Property
 
