@@ -223,6 +223,7 @@ Public Class clsBodyFatEssentialDB
 
         ' Added last to match the Where placeholder's place at the end of the statement.
         OLEDBParam.Add("@PrimaryKey_BodyFatEssentialID", OleDbType.BigInt, intBodyFatEssentialID, ParameterDirection.Input)
+        If strSQLSET.Length = 0 Then Exit Sub
         strSQL = "Update tblBodyFatEssential Set " & strSQLSET & " Where BodyFatEssentialID = @PrimaryKey_BodyFatEssentialID"
 
         Me.DBConnect.ExecuteNonQuery(strSQL, OLEDBParam)

@@ -331,6 +331,7 @@ Public Class clsBodyFatRecommendDB
 
         ' Added last to match the Where placeholder's place at the end of the statement.
         OLEDBParam.Add("@PrimaryKey_BodyFatID", OleDbType.BigInt, intBodyFatID, ParameterDirection.Input)
+        If strSQLSET.Length = 0 Then Exit Sub
         strSQL = "Update tblBodyFatRecommend Set " & strSQLSET & " Where BodyFatID = @PrimaryKey_BodyFatID"
 
         Me.DBConnect.ExecuteNonQuery(strSQL, OLEDBParam)

@@ -925,7 +925,8 @@ Public Class clsBodyRankDB
         ' Added after all the Set parameters because its placeholder comes last in the text. Under
         ' positional binding, moving it would pair the ID with a wrong column.
         ParamCOL.Add("@PrimaryKey_ID", OleDb.OleDbType.BigInt, intID, ParameterDirection.Input)
-        ' At least one property must be set, or Set is followed directly by Where.
+        ' With no property set there is nothing to update.
+        If strFields.Length = 0 Then Exit Sub
         strSQL = "Update tblBodyRank Set " & strFields & " Where ID = @PrimaryKey_ID"
         DBConnect.ExecuteNonQuery(strSQL, ParamCOL)
 

@@ -311,6 +311,7 @@ Public Class clsDynamicTextDB
         ' therefore selects the row with the new key, not the one that was loaded.
         OLEDBParam.Add("@PrimaryKey_BodyFatStatus", OleDb.OleDbType.Integer, intBodyFatStatus, ParameterDirection.Input)
         OLEDBParam.Add("@PrimaryKey_WeightStatus", OleDb.OleDbType.Integer, intWeightStatus, ParameterDirection.Input)
+        If tmpFieldList.Length = 0 Then Exit Sub
         tmpStr = "Update tblDynamicText Set " & tmpFieldList & " Where BodyFatStatus = @PrimaryKey_BodyFatStatus AND WeightStatus = @PrimaryKey_WeightStatus"
         DBConnect.ExecuteNonQuery(tmpStr, OLEDBParam)
     End Sub

@@ -237,6 +237,7 @@ Public Class clsExerciseCaloriesDB
 		' The key parameter is added after every Set parameter because its placeholder comes
 		' last in the SQL text.
 		tmpOLEDBParamCOL.Add("@PrimaryKey_ExerciseID", OleDbType.BigInt, intExerciseID, ParameterDirection.Input)
+		If tmpSQLParam.Length = 0 Then Exit Sub
 		tmpSQL = "Update tblExerciseCalories" & _
 				" Set " & tmpSQLParam & _
 				" Where ExerciseID = @PrimaryKey_ExerciseID"

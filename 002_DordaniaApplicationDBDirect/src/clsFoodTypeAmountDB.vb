@@ -249,6 +249,7 @@ Public Class clsFoodTypeAmountDB
 		 
 		' Added last to match the position of its placeholder after the Set list.
 		tmpOLEDBParamCOL.Add("@PrimaryKey_FoodAmountID", OleDbType.BigInt, intFoodAmountID, ParameterDirection.Input)
+		If tmpSQLParam.Length = 0 Then Exit Sub
 		tmpSQL = "Update tblFoodTypeAmount" & _
 				" Set " & tmpSQLParam & _
 				" Where FoodAmountID = @PrimaryKey_FoodAmountID"

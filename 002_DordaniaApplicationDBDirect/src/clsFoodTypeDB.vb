@@ -245,6 +245,7 @@ Public Class clsFoodTypeDB
 		 
 		' Added after all Set parameters because the key placeholder is last in the text.
 		tmpOLEDBParamCOL.Add("@PrimaryKey_FoodTypeID", OleDbType.BigInt, intFoodTypeID, ParameterDirection.Input)
+		If tmpSQLParam.Length = 0 Then Exit Sub
 		tmpSQL = "Update tblFoodType" & _
 				" Set " & tmpSQLParam & _
 				" Where FoodTypeID = @PrimaryKey_FoodTypeID"

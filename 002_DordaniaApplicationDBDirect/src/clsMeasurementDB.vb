@@ -668,6 +668,7 @@ Public Sub Update()
 	' For example, with only Weight set the text is Update tblMeasurements Set Weight =
 	' @Weight Where MeasurementID = @PrimaryKey_MeasurementID, with parameters Weight then the
 	' key.
+	If strListFields.Length = 0 Then Exit Sub
 	strSQL = "Update tblMeasurements Set " & strListFields & " Where MeasurementID = @PrimaryKey_MeasurementID"
 
 		DBConnect.ExecuteNonQuery(strSQL, UpdateOLEDBParams)

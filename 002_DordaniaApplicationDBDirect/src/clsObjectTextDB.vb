@@ -281,6 +281,7 @@ Public Class clsObjectTextDB
 		' The key parameter is added last because its placeholder is the last in the statement,
 		' and binding is positional.
 		objOLEDBParamCOL.Add("@PrimaryKey_ObjectDataID", OleDbType.BigInt, intObjectDataID, ParameterDirection.Input)
+		If strSetList.Length = 0 Then Exit Sub
 		strSQL = "Update tblObjectText Set " & strSetList & " Where ObjectDataID = @PrimaryKey_ObjectDataID"
 		DBConnect.ExecuteNonQuery(strSQL, objOLEDBParamCOL)
 	End Sub

@@ -213,6 +213,7 @@ Public Class clsSystemMessageDB
 		' takes the MessageKey value held now.
 		OLEDBParam.Add("@PrimaryKey_MessageKey", OleDb.OleDbType.VarWChar, strMessageKey, ParameterDirection.Input)
 
+		If strFieldValue.Length = 0 Then Exit Sub
 		strSQL = "Update tblSystemMessages Set " & strFieldValue & " Where MessageKey = @PrimaryKey_MessageKey"
 		DBConnect.ExecuteNonQuery(strSQL, OLEDBParam)
 	End Sub

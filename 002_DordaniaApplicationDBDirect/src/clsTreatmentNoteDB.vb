@@ -231,6 +231,7 @@ Public Class clsTreatmentNoteDB
 		' placeholder.
 		OLEDBParam.Add("@PrimaryKey_TreatmentNoteID", OleDb.OleDbType.BigInt, intTreatmentNoteID, ParameterDirection.Input)
 
+		If strFieldValue.Length = 0 Then Exit Sub
 		strSQL = "Update tblTreatmentNote Set " & strFieldValue & " Where TreatmentNoteID = @PrimaryKey_TreatmentNoteID"
 		DBConnect.ExecuteNonQuery(strSQL, OLEDBParam)
 	End Sub

@@ -842,6 +842,7 @@ Public Class clsUserDB
 		tmpOLEDBParam.Add("@PrimaryKey_UserID", OleDbType.BigInt, intUserID, ParameterDirection.Input)
 		' With FirstName and Weight set, this gives Update tblUsers Set FirstName = @FirstName ,
 		' Weight = @Weight Where UserID = @PrimaryKey_UserID, with three parameters in that order.
+		If strQueryColumnNameValue.Length = 0 Then Exit Sub
 		strQuery = "Update tblUsers Set " & strQueryColumnNameValue & " Where UserID = @PrimaryKey_UserID"
 
 		Call DBConnect.ExecuteNonQuery(strQuery, tmpOLEDBParam)
