@@ -1165,7 +1165,7 @@ Public Class clsMeasurement
       ElseIf Me.BodyFat >= tmpBodyFatRecommend.S4 Then
          Return enmDynamicTextBodyFat.AboveMidRange
 
-      ElseIf Me.BodyFat >= tmpBodyFatRecommend.S1 And Me.BodyFat <= tmpBodyFatRecommend.S2 Then
+      ElseIf Me.BodyFat >= tmpBodyFatRecommend.S1 And Me.BodyFat < tmpBodyFatRecommend.S3 Then
          Return enmDynamicTextBodyFat.Perfect
 
       End If
