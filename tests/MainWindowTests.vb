@@ -184,6 +184,9 @@ Public Class MainWindowTests
                                           Part(Form, "btnBackup").PerformClick()
                                           Part(Form, "lstFiles").SelectedIndex = Part(Form, "lstFiles").FindString("0001")
                                           Part(Form, "mnuRename").PerformClick()
+                                          ' A cancelled rename keeps the name.
+                                          Part(Form, "lstFiles").SelectedIndex = Part(Form, "lstFiles").FindString("0001")
+                                          Part(Form, "mnuRename").PerformClick()
                                           Part(Form, "lstFiles").SelectedIndex = Part(Form, "lstFiles").FindString("0002")
                                           Part(Form, "mnuDelete").PerformClick()
                                           Part(Form, "mnuLocate").PerformClick()
@@ -193,7 +196,7 @@ Public Class MainWindowTests
                                       Sub(F)
                                           F.Controls.OfType(Of TextBox)().First().Text = "לפני דיאטה"
                                           F.DialogResult = DialogResult.OK
-                                      End Sub, Answer(DialogResult.Yes))
+                                      End Sub, Answer(DialogResult.Cancel), Answer(DialogResult.Yes))
                 BackupForm(Db.Folder).ShowDialog(Window)
                 User.Done()
             End Using

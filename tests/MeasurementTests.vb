@@ -22,6 +22,9 @@ Public Class MeasurementTests
         Dim u As New clsUser(NoDB, NoDB)
         u.BirthDate = Today.AddDays(-365 * 30 - 10)
         Assert.Equal(30, u.Age)
+        ' Three days before the 30th birthday, with its leap days.
+        u.BirthDate = Today.AddYears(-30).AddDays(3)
+        Assert.Equal(29, u.Age)
     End Sub
 
 End Class

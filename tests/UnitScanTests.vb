@@ -105,7 +105,7 @@ Public Class CalcBFTests
     ' Each calibration set s has only its constant 0 = K(s), so the result shows the set used.
     Private Shared ReadOnly K() As Double = {10, 0, 20, 0, 30, 40}
 
-    Private Shared Function BodyFat(ByVal Age As Integer, ByVal Type As enmMeasurementType, Optional ByVal Adult As Double = 10) As Double
+    Private Shared Function BodyFat(ByVal Age As Integer, ByVal Type As enmMeasurementType, Optional ByVal Adult As Double = 10, Optional ByVal BmiK As Double = 0) As Double
         Dim Info As New clsUnitInfo
         Dim Zero(5) As SUBJ_DATA_100
         For s As Integer = 0 To 5
@@ -113,6 +113,7 @@ Public Class CalcBFTests
             Zero(s) = New SUBJ_DATA_100
         Next
         Info.kVals(0, 0) = Adult
+        Info.kVals(8, 5) = BmiK
         Dim SD As New SUBJ_DATA_100 With {.Age = Age, .MeasurementType = Type, .Gender = enmGender.Male, .Weight = 70, .Height = 170}
         CalcBF(SD, Info, True, Zero)
         Return SD.sampleBF
@@ -130,6 +131,8 @@ Public Class CalcBFTests
         Assert.Equal(10.0, BodyFat(4, 0), 6)
         Assert.Equal(30.0, BodyFat(8, enmMeasurementType.Child_TBW), 6)
         Assert.Equal(40.0, BodyFat(30, enmMeasurementType.BCM), 6)
+        ' The BCM set's constant 8 takes the BMI over 100: 70 kg at 1.70 m is 24.22.
+        Assert.Equal(40 + 10 * 70 / 1.7 ^ 2 / 100, BodyFat(30, enmMeasurementType.BCM, BmiK:=10), 6)
     End Sub
 
     <Fact>
