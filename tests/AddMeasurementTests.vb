@@ -216,7 +216,7 @@ Public Class AddMeasurementTests
 
     ''' <summary>
     ''' The reset pings COM1 first: with no unit there, its message; with the stand-in unit, a reset and
-    ''' the one scan of the man's normal type give 004's value for 80 kg and 175 cm: 20 + 10 log10(3)
+    ''' the one scan of the man's normal type give DordaniaApplicationUnitScan's value for 80 kg and 175 cm: 20 + 10 log10(3)
     ''' - 5 log10(2) + 8 (80 * 2.2046 / 100 - 1.5) - 20 (175 / 2.54 / 100 - 0.66) + 0.5 = 25.296.
     ''' The unit gone after that reset, the reading fails with the same message.
     ''' </summary>

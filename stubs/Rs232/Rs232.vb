@@ -1,4 +1,4 @@
-' Stand-in for the outside serial-port class Rs232, which 004's mdlGlobal and 003's Device6100 and
+' Stand-in for the outside serial-port class Rs232, which DordaniaApplicationUnitScan's mdlGlobal and RenlaLix's Device6100 and
 ' MultiNurseMsr use unqualified. A replacement over System.IO.Ports with the members those callers use.
 ' Port n opens the device that the environment variable COM<n> names (e.g. COM1=/tmp/renlalix-unit),
 ' else /dev/ttyS<n-1> (COM<n> on Windows); port 0 names a device only through COM0. Mono cannot open a pseudo-terminal as a SerialPort (it fails

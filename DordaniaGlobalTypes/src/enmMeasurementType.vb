@@ -5,7 +5,7 @@ Public Enum enmMeasurementType
 	Normal = 1
 	Athletic_1 = 2
 	Athletic_3 = 3
-	' Children's calibration sets of 004's CalcBF (total body water, body cell mass).
+	' Children's calibration sets of DordaniaApplicationUnitScan's CalcBF (total body water, body cell mass).
 	Child_TBW = 4
 	BCM = 5
 End Enum
