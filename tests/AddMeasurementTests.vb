@@ -309,14 +309,18 @@ Public Class AddMeasurementTests
         Using Fresh As New FreshDatabases(), Window As MeasurementsManagment = mdlStart.MainWindow(), Add As AddMeasurement = Dialog(Window, 0)
             Window.CurrentUser.BirthDate = Today.AddYears(-41).AddDays(-100)
             Find(Of TextBox)(Add, "txtHeight").Text = "170.5"
+            Dim Cuff As String = Environment.GetEnvironmentVariable("COM0"), Silent As String = Environment.GetEnvironmentVariable("COM" & StandInUnit.Port6100)
             WhenShown("MultiNurseMsr", Sub(Nurse)
                                            Dim Button1 As Button = Find(Of Button)(Nurse, "Button1")
                                            Dialogs.Raise(Nurse, "Activated")
-                                           For Each Caption As String In {"המשך", "בחר משקל זה", "מדידה"}
+                                           For Each Caption As String In {"המשך", "בחר משקל זה", "מדידה", "מדידה"}
                                                Dim Waited As Stopwatch = Stopwatch.StartNew()
                                                Do Until Button1.Text = Caption And Button1.Enabled Or Waited.ElapsedMilliseconds > 20000
                                                    Application.DoEvents()
                                                Loop
+                                               ' The first measurement goes to a port where no cuff answers (the 6100's, which
+                                               ' waits for its ESC): it ends after a minute with nothing heard, the second is measured.
+                                               If Caption = "מדידה" Then Environment.SetEnvironmentVariable("COM0", If(Environment.GetEnvironmentVariable("COM0") = Cuff, Silent, Cuff))
                                                Button1.PerformClick()
                                            Next
                                            Find(Of Button)(Nurse, "btnMeasure").PerformClick()

@@ -274,8 +274,13 @@ L0:
         Dim mcrc As String = Fill(Hex(CRC), 2)
         rs.Write("M0001" & re & we & ag & "00" & ge & "01" & mcrc & vbCrLf)
         ' Wait for m message - correct CRC received. From now on we wait for d message
+        ' A minute with nothing heard from the cuff (silent, unplugged or its port closed) is a time-out.
+        Dim Heard As String, LastHeard As Date = Now
         While (True)
-            CuffSaid = CuffSaid & ReadAll
+            Heard = ReadAll
+            If Heard <> "" Then LastHeard = Now
+            If Now > LastHeard.AddMinutes(1) Then Return (CuffReply.TIME_OUT)
+            CuffSaid = CuffSaid & Heard
             ' Check error responses
             If InStr(CuffSaid, "ABORT") Then Return (CuffReply.MEASURE_ABORT)
             If InStr(CuffSaid, "BAD_DATA") Then Return (CuffReply.MEASURE_BAD_DATA)
