@@ -30,6 +30,7 @@ Public Class frmFoodUnits
         ' Each row is stored at Items.Count before Add, so its array index equals the index of the
         ' item about to be added.
         While dr.Read()
+            ReDim Preserve UnitWt(lstUnits.Items.Count), UnitName(lstUnits.Items.Count)
             If dr(5) Is DBNull.Value Then
                 ' A row with no weight is taken as 100 grams.
                 UnitWt(lstUnits.Items.Count) = 100
@@ -41,6 +42,7 @@ Public Class frmFoodUnits
         End While
 
         dr.Close()
+        cn.Close()
         ' This item must stay last, because btnOK_Click treats the last index as the typed-weight
         ' option.
         lstUnits.Items.Add("כמות מדודה (שקילה)")
@@ -76,6 +78,7 @@ Public Class frmFoodUnits
             ' Split current food size to seperate term and weight
             vssTemp = Split(strUnits(i).Trim(), "=")
             ' Add item to list
+            ReDim Preserve UnitWt(lstUnits.Items.Count), UnitName(lstUnits.Items.Count)
             UnitWt(lstUnits.Items.Count) = vssTemp(1)
             UnitName(lstUnits.Items.Count) = vssTemp(0)
             lstUnits.Items.Add(vssTemp(0) & "  (" & UnitWt(lstUnits.Items.Count) & " גרם)")
