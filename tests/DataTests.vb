@@ -98,6 +98,12 @@ Public Class DataTests
         Assert.Equal("ארוחת בוקר", loaded.FoodMenu)
         Dim rows As New clsObjectDataCOL(User)
         Assert.Equal(2, rows.LoadByObjectIDObjectType(loaded.MeasurementID, enmObjectDataType.Measurement))
+        ' A value with a fraction reads back whole through each Double getter.
+        loaded.SetData(1, "Waist", "80.5")
+        Assert.Equal(80.5, loaded.GetDataDouble(1, "Waist"))
+        u.SetData(1, "Waist", "81.5")
+        Assert.Equal(81.5, u.GetDataDouble(1, "Waist"))
+        Assert.Equal(81.5, clsObjectData.GetDataDBL(User, enmObjectDataType.User, 1, 1, "Waist"))
 
         loaded.DeleteAllMyInfo()
         Assert.Equal(0, u.GetMeasurements().Count)
@@ -111,6 +117,19 @@ Public Class DataTests
         Dim fat As clsBodyFatRecommend = u.GetBodyFatRecommend()
         Assert.Equal(10.0, fat.S1)
         Assert.Equal(35.0, fat.S6)
+        ' Between S2 and S3 a measurement's fat is in the perfect range.
+        Dim m As New clsMeasurement(User, Stat)
+        m.UserID = 1
+        m.BodyFat = 17.5
+        Assert.Equal(enmDynamicTextBodyFat.Perfect, m.GetDynamicTextBodyFat())
+
+        ' The age's formula row, loaded and saved again unchanged, gives the man's factor.
+        Dim row As New clsFormula_BMR_E(Stat)
+        row.Age = u.Age : row.Male = 1.5
+        row.Insert()
+        Assert.True(row.LoadByAge(u.Age))
+        row.Update()
+        Assert.Equal(1.5, u.Calc_BMR_E())
 
         Dim ranks As New clsBodyRankCOL(Stat)
         Assert.Equal(2, ranks.LoadByGenderAge(u.Gender, u.Age))

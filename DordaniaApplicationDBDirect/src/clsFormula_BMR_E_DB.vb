@@ -175,6 +175,7 @@ Public Class clsFormula_BMR_E_DB
             strFields = strFields & "Male = @Male"
             OleDBParam.Add("@Male", OleDbType.Double, dblMale, ParameterDirection.Input)
         End If
+        If strFields.Length = 0 Then Exit Sub
         ' This is added last because the Where placeholder comes after every Set placeholder and
         ' parameters bind by position.
         OleDBParam.Add("@PrimaryKey_Age", OleDbType.Integer, intAge, ParameterDirection.Input)

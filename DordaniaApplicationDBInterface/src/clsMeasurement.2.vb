@@ -110,8 +110,8 @@ Public Class clsMeasurement
 	Public Function GetDataINT(ByVal Group As Integer, ByVal Key As String) As Integer
 		Return CInt(Me.GetData(Group, Key))
 	End Function
-	Public Function GetDataDouble(ByVal Group As Integer, ByVal Key As String) As Integer
-		Return CInt(CDbl(Me.GetData(Group, Key)))
+	Public Function GetDataDouble(ByVal Group As Integer, ByVal Key As String) As Double
+		Return CDbl(Me.GetData(Group, Key))
 	End Function
 
 #Region " TNUA properties     "

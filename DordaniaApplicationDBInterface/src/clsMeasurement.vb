@@ -98,7 +98,7 @@ Public Class clsMeasurement
       Dim Data As String = Me.GetData(Group, Key)
       Return CInt(Data)
    End Function
-   Public Function GetDataDouble(Group As Integer, Key As String) As Integer ' Load Integer by Group
+   Public Function GetDataDouble(Group As Integer, Key As String) As Double ' Load Double by Group
       Dim Data As String = Me.GetData(Group, Key)
       Return CDbl(Data)
    End Function

@@ -32,8 +32,8 @@ Public Class clsObjectData
 	Public Overloads Shared Function GetDataINT(ByVal DBConnect As clsDBConnect, ByVal ObjectType As enmObjectDataType, ByVal ObjectID As Integer, ByVal Group As Integer, ByVal Key As String) As Integer
 		Return CInt(GetData(DBConnect, ObjectType, ObjectID, Group, Key))
 	End Function
-	Public Overloads Shared Function GetDataDBL(ByVal DBConnect As clsDBConnect, ByVal ObjectType As enmObjectDataType, ByVal ObjectID As Integer, ByVal Group As Integer, ByVal Key As String) As Integer
-		Return CInt(CDbl(GetData(DBConnect, ObjectType, ObjectID, Group, Key)))
+	Public Overloads Shared Function GetDataDBL(ByVal DBConnect As clsDBConnect, ByVal ObjectType As enmObjectDataType, ByVal ObjectID As Integer, ByVal Group As Integer, ByVal Key As String) As Double
+		Return CDbl(GetData(DBConnect, ObjectType, ObjectID, Group, Key))
 	End Function
 	''' <summary>
 	''' Returns the Data of whatever the load left in the object, so callers must handle a missing

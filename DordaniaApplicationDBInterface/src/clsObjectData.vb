@@ -36,11 +36,10 @@ Public Class clsObjectData
         Return CType(GetData(DBConnect, ObjectType, ObjectID, Group, Key), Integer)
     End Function
     ''' <summary>
-    ''' Parses the text as a Double, then CInt rounds it to the nearest whole number with halves
-    ''' going to even: "2.5" gives 2 and "3.5" gives 4.
+    ''' Parses the text as a Double, so "2.5" gives 2.5.
     ''' </summary>
-    Public Shared Function GetDataDBL(ByVal DBConnect As clsDBConnect, ByVal ObjectType As enmObjectDataType, ByVal ObjectID As Integer, ByVal Group As Integer, ByVal Key As String) As Integer
-        Return CInt(CType(GetData(DBConnect, ObjectType, ObjectID, Group, Key), Double))
+    Public Shared Function GetDataDBL(ByVal DBConnect As clsDBConnect, ByVal ObjectType As enmObjectDataType, ByVal ObjectID As Integer, ByVal Group As Integer, ByVal Key As String) As Double
+        Return CType(GetData(DBConnect, ObjectType, ObjectID, Group, Key), Double)
     End Function
     ''' <summary>
     ''' Whether a row was found is not reported, so on no match the result is whatever Data holds on

@@ -266,7 +266,7 @@ Public Class clsUser
     Public Function GetDataINT(ByVal Group As Int32, ByVal Key As String) As Int32
         Return CType(GetData(Group, Key), Int32)
     End Function
-    Public Function GetDataDouble(ByVal Group As Int32, ByVal Key As String) As Int32
+    Public Function GetDataDouble(ByVal Group As Int32, ByVal Key As String) As Double
         Return CType(GetData(Group, Key), Double)
     End Function
 

@@ -239,8 +239,8 @@ Public Class clsUser
     Public Function GetDataINT(ByVal Group As Integer, ByVal Key As String) As Integer
         Return CType(GetData(Group, Key), Integer)
     End Function
-    Public Function GetDataDouble(ByVal Group As Integer, ByVal Key As String) As Integer
-        Return CInt(CType(GetData(Group, Key), Double))
+    Public Function GetDataDouble(ByVal Group As Integer, ByVal Key As String) As Double
+        Return CType(GetData(Group, Key), Double)
     End Function
 #End Region
 #Region "Test"
