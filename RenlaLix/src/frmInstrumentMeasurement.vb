@@ -93,7 +93,7 @@ Public Class frmInstrumentMeasurement
                 End If
 
             Catch objException As Exception
-                System.Diagnostics.Debugger.Break()
+                If System.Diagnostics.Debugger.IsAttached Then System.Diagnostics.Debugger.Break()
             End Try
 
             intPortNumber = intPortNumber + 1
