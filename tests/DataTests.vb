@@ -98,7 +98,7 @@ Public Class DataTests
         Assert.Equal("ארוחת בוקר", loaded.FoodMenu)
         Dim rows As New clsObjectDataCOL(User)
         Assert.Equal(2, rows.LoadByObjectIDObjectType(loaded.MeasurementID, enmObjectDataType.Measurement))
-        ' A value with a fraction reads back whole through each Double getter.
+        ' A value with a fraction keeps it through each Double getter.
         loaded.SetData(1, "Waist", "80.5")
         Assert.Equal(80.5, loaded.GetDataDouble(1, "Waist"))
         u.SetData(1, "Waist", "81.5")
